@@ -1,0 +1,53 @@
+Partial Class frmMain
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents DefaultLookAndFeel1 As DevExpress.LookAndFeel.DefaultLookAndFeel
+    Friend WithEvents BarManager1 As DevExpress.XtraBars.BarManager
+    Friend WithEvents Bar1 As DevExpress.XtraBars.Bar
+    Friend WithEvents Bar2 As DevExpress.XtraBars.Bar
+    Friend WithEvents Bar3 As DevExpress.XtraBars.Bar
+    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents RibbonPageGroup1 As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents mnuFile As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents mnuFileExit As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuExit As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuSettings As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents mnuSettingsConfig As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuHelp As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents mnuUserManual As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem1 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuRegistration As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuOrderInfo As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuHomePage As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuSystemInformation As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuAboutPostAssistant As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem2 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem3 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents tbHelp As DevExpress.XtraBars.BarLargeButtonItem
+    Friend WithEvents BarButtonItem4 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents tbExitProgram As DevExpress.XtraBars.BarLargeButtonItem
+    Friend WithEvents tbAdd As DevExpress.XtraBars.BarLargeButtonItem
+    Friend WithEvents tbEdit As DevExpress.XtraBars.BarLargeButtonItem
+    Friend WithEvents BarLargeButtonItem1 As DevExpress.XtraBars.BarLargeButtonItem
+    Friend WithEvents tbSettings As DevExpress.XtraBars.BarLargeButtonItem
+    Friend WithEvents tbSendAll As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents tbSendChecked As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents tbSendSelectedMess As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents tbStop As DevExpress.XtraBars.BarLargeButtonItem
+    Friend WithEvents tbStartPost As DevExpress.XtraBars.BarLargeButtonItem
+    Friend WithEvents PopupMenu1 As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents tbSendAllMessages As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents tbSendCheckedMessages As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents tbSendSelectedMessage As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents tbHome As DevExpress.XtraBars.BarLargeButtonItem
+    Friend WithEvents BarLargeButtonItem2 As DevExpress.XtraBars.BarLargeButtonItem
+    Friend WithEvents BarLargeButtonItem3 As DevExpress.XtraBars.BarLargeButtonItem
+    Friend WithEvents tbLogs As DevExpress.XtraBars.BarLargeButtonItem
+    Friend WithEvents tbRefresh As DevExpress.XtraBars.BarLargeButtonItem
+    Friend WithEvents tbNewsReader As DevExpress.XtraBars.BarLargeButtonItem
+End Class
