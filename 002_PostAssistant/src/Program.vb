@@ -27,6 +27,11 @@ Friend Class Program
             ' afterwards.
             RegReminder.ShowDialog()
         End If
+        ' Shown after the reminder, which this TopMost splash would cover. Its timer closes it once
+        ' frmMain's first activation sets MainFormLoaded.
+        Dim Splash As New frmSplash
+        Splash.Show()
+        Application.DoEvents()
         Application.Run(frmMain)
     End Sub
 End Class

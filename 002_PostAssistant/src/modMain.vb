@@ -17,7 +17,9 @@ Module modMain
         DATE_WITH_RANDOM_SUFFIX_NUMBER
     End Enum
 
-    Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Long)
+    Public Sub Sleep(ByVal dwMilliseconds As Long)
+        System.Threading.Thread.Sleep(CInt(dwMilliseconds))
+    End Sub
     ''' <summary>
     ''' Set only by CheckRegistration. It is True when the stored key matches the expected literal.
     ''' </summary>
