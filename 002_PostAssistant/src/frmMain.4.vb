@@ -96,7 +96,7 @@ ErrorHandel:
     ''' Runs repeatedly while oYenc encodes and moves the status-bar progress bar. DoEvents lets the
     ''' bar repaint while the encode holds the UI thread.
     ''' </summary>
-    Private Sub oYenc_Progress(ByVal Value As Integer, ByVal Total As Integer, ByVal Operation As nsoftware.IPWorks.EventOperation) Handles oYenc.Progress
+    Private Sub oYenc_Progress(ByVal Value As Integer, ByVal Total As Integer, ByVal Operation As EventOperation) Handles oYenc.Progress
         On Error Resume Next
 
         ' "/" divides as floating point and the result is rounded into the Integer, so Value 150
