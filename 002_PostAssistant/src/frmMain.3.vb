@@ -122,7 +122,6 @@ Partial Public Class frmMain
 
                 'Make sure that at least one group is configured to post to for checked messages
                 For i = 0 To oMessageSettings.Count - 1
-                    If MessageDisplay1.lvMessages.Items(i).Checked = True Then
                         If oMessageSettings(i).UseCustomGroupList = True Then
                             If oMessageSettings(i).SelectedGroupsList.Count = 0 Then
                                 Dim ResponseYesOrNo As MsgBoxResult = MsgBox("The " & oMessageSettings(i).MessageName _
@@ -146,15 +145,14 @@ Partial Public Class frmMain
                                 Return False
                             End If
                         End If
-                    End If
                 Next
 
             Case SendMethod.SEND_SELECTED_MESSAGE
 
                 'Make sure that at least one group is configured to post to for the selected message
-                If oMessageSettings(MessageListViewIndex).UseCustomGroupList = True Then
-                    If oMessageSettings(i).SelectedGroupsList.Count = 0 Then
-                        Dim ResponseYesOrNo As MsgBoxResult = MsgBox("The " & oMessageSettings(MessageListViewIndex).MessageName _
+                If oMessageSettings(0).UseCustomGroupList = True Then
+                    If oMessageSettings(0).SelectedGroupsList.Count = 0 Then
+                        Dim ResponseYesOrNo As MsgBoxResult = MsgBox("The " & oMessageSettings(0).MessageName _
                             & " message doesn't have any groups configured to post to." & vbNewLine _
                             & "Would you like to add some groups now?", MsgBoxStyle.YesNo)
                         If ResponseYesOrNo = MsgBoxResult.Yes Then
@@ -281,6 +279,32 @@ Partial Public Class frmMain
 		' connection up or the attempt is abandoned.
 		tmrTimeOut.Enabled = True
 
+		Call ApplyNewsServerSettings()
+
+		' A connect error resets the form and stops the watchdog, so no second "couldn't establish
+		' connection" message follows.
+		Try
+			'Start connecting...
+			oNNTP.Connect()
+		Catch
+			Dim strErrDesc As String
+			strErrDesc = Err.Description
+			Call ResetFormControls()
+			tmrTimeOut.Enabled = False
+			MsgBox(strErrDesc, MsgBoxStyle.Critical, "Error Connecting To News Server")
+			Exit Sub
+		End Try
+
+		' Success is detected by polling rather than by Connect returning; tmrConnectStatus starts
+		' posting once Connected is True.
+		tmrConnectStatus.Enabled = True
+
+	End Sub
+
+	''' <summary>
+	''' Gives oNNTP the firewall, server and login values that LoadSettings loaded.
+	''' </summary>
+	Private Sub ApplyNewsServerSettings()
 		oNNTP.Firewall.FirewallType = FirewallType
 		oNNTP.Firewall.Host = FirewallHost
 		oNNTP.Firewall.User = FirewallUsername
@@ -302,25 +326,6 @@ Partial Public Class frmMain
 			oNNTP.User = ""
 			oNNTP.Password = ""
 		End If
-
-		' A connect error resets the form and stops the watchdog, so no second "couldn't establish
-		' connection" message follows.
-		Try
-			'Start connecting...
-			oNNTP.Connect()
-		Catch
-			Dim strErrDesc As String
-			strErrDesc = Err.Description
-			Call ResetFormControls()
-			tmrTimeOut.Enabled = False
-			MsgBox(strErrDesc, MsgBoxStyle.Critical, "Error Connecting To News Server")
-			Exit Sub
-		End Try
-
-		' Success is detected by polling rather than by Connect returning; tmrConnectStatus starts
-		' posting once Connected is True.
-		tmrConnectStatus.Enabled = True
-
 	End Sub
 
 	''' <summary>
@@ -497,6 +502,7 @@ Partial Public Class frmMain
 			tbStop.Enabled = True
 			tmrConnectStatus.Enabled = False
 			tmrTimeOut.Enabled = False
+			miServerConnectTO = 0
 			Call PostArticle()
 
 		End If
@@ -538,6 +544,215 @@ Partial Public Class frmMain
 		StopPosting = True
 		tbStop.Enabled = False
 		tbStartPost.Enabled = True
+	End Sub
+
+	''' <summary>
+	''' Posts one article at the current cursors: the group, the subject from the subject list with
+	''' the project's random characters, the sender, the headers, the body by the message's format
+	''' with its signature, and this post's attachments or yEnc parts. A success is logged by
+	''' oNNTP_OnEndTransfer, which moves on to the next post; a post that fails before its transfer
+	''' ends is logged as failed here and posting goes on with the next.
+	''' </summary>
+	Private Sub PostArticle()
+		Dim oMessage As MessageSettings = oMessageSettings(miMessageIndex)
+		Dim iPostCountBefore As Integer = PostCount
+		Dim strText, strYencParts As String
+		Dim oFiles As New List(Of String)
+		Dim i As Integer
+
+		Try
+			If oMessage.UseCustomGroupList = True Then
+				oNNTP.CurrentGroup = oMessage.SelectedGroupsList(miGroupIndex)
+			Else
+				oNNTP.CurrentGroup = oProjectSettings.SelectedGroupsList(miGroupIndex)
+			End If
+
+			CurrentSubject = GetRandomChars(oProjectSettings.RandomCharsPrependSubject, oProjectSettings.RandomCharsSubjectType) _
+				& oMessage.SubjectList(miSubjectListIndex) & GetRandomChars(oProjectSettings.RandomCharsAppendSubject, oProjectSettings.RandomCharsSubjectType)
+			oNNTP.ArticleSubject = CurrentSubject
+
+			' Custom senders are used in turn, one per post.
+			If oMessage.UseCustomeSendersList = True AndAlso oMessage.SendersList.Count > 0 Then
+				oNNTP.ArticleFrom = oMessage.SendersList(miCustomSendersListIndex Mod oMessage.SendersList.Count)
+				miCustomSendersListIndex = (miCustomSendersListIndex + 1) Mod oMessage.SendersList.Count
+			Else
+				oNNTP.ArticleFrom = oProjectSettings.FromName & " <" & oProjectSettings.FromEmail & ">"
+			End If
+
+			oNNTP.OtherHeaders = ""
+			If oProjectSettings.Organization <> "" Then oNNTP.OtherHeaders &= "Organization: " & oProjectSettings.Organization & vbCrLf
+			If oProjectSettings.ReplyToEmail <> "" Then oNNTP.OtherHeaders &= "Reply-To: " & oProjectSettings.ReplyToEmail & vbCrLf
+			If oProjectSettings.Xposter <> "" Then oNNTP.OtherHeaders &= "X-Poster: " & oProjectSettings.Xposter & vbCrLf
+			If oMessage.OptionalHeaders.Trim <> "" Then oNNTP.OtherHeaders &= oMessage.OptionalHeaders.Trim & vbCrLf
+
+			strText = oMessage.TextMessage
+			If oMessage.SignatureFile <> "" Then strText = strText & vbCrLf & vbCrLf & oMessage.SignatureFile
+			strText = strText & GetRandomChars(oProjectSettings.RandomCharsAppendMessage, oProjectSettings.RandomCharsMessageType)
+
+			' This post's attachments: all of them, or the next ones in turn, moving the cursors the
+			' way GetPostCount counts them. With yEnc, the next encoded parts go in the body instead.
+			strYencParts = ""
+			If oMessage.Attachments.Count > 0 Then
+				If oMessage.SendAllAttachmentsWithEachPost Then
+					For i = 0 To oMessage.Attachments.Count - 1
+						If oMessage.yEncodeAttachments Then
+							For Each strPart As String In oMessage.yEncodedAttachments(i)
+								strYencParts &= strPart
+							Next
+						ElseIf IO.File.Exists(oMessage.Attachments(i)) Then
+							oFiles.Add(oMessage.Attachments(i))
+						End If
+					Next
+				Else
+					For i = miAttachmentIndex To miAttachmentIndex + oMessage.NumberOfAttachmentsWithEachPost - 1
+						If IO.File.Exists(oMessage.Attachments(miAttachmentIndex)) Then
+							If oMessage.yEncodeAttachments Then
+								strYencParts &= CStr(oMessage.yEncodedAttachments(miAttachmentIndex)(miYencAttachmentIndex))
+								If miYencAttachmentIndex >= oMessage.yEncodedAttachments(miAttachmentIndex).Count - 1 Then
+									miAttachmentIndex += 1
+									miYencAttachmentIndex = 0
+								Else
+									miYencAttachmentIndex += 1
+								End If
+							Else
+								oFiles.Add(oMessage.Attachments(miAttachmentIndex))
+								miAttachmentIndex += 1
+							End If
+						Else
+							miAttachmentIndex += 1
+						End If
+						If miAttachmentIndex >= oMessage.Attachments.Count Then Exit For
+					Next
+				End If
+			End If
+
+			If oMessage.MessageFormat = MessageSettings.Message_Format.TEXT And oFiles.Count = 0 Then
+				oNNTP.ArticleText = strText & vbCrLf & strYencParts
+			Else
+				' A MIME article: text and/or HTML (multipart/alternative when both and nothing else),
+				' the yEnc parts byte for byte, then the attached files.
+				Mime1.ResetData()
+				If oMessage.MessageFormat <> MessageSettings.Message_Format.HTML Then
+					Mime1.Parts.Add(New MIMEPart With {.DecodedString = strText, .ContentType = "text/plain"})
+				End If
+				If oMessage.MessageFormat <> MessageSettings.Message_Format.TEXT Then
+					Mime1.Parts.Add(New MIMEPart With {.DecodedString = oMessage.HtmlMessage, .ContentType = "text/html"})
+				End If
+				If strYencParts <> "" Then
+					Mime1.Parts.Add(New MIMEPart With {.DecodedStringB = Encoding.GetEncoding(28591).GetBytes(strYencParts), .ContentType = "text/plain", .Encoding = MIMEPartEncodings.pe8Bit})
+				End If
+				For Each strFile As String In oFiles
+					Mime1.Parts.Add(New MIMEPart With {.DecodedFile = strFile})
+				Next
+				If Mime1.Parts.Count = 2 And oMessage.MessageFormat = MessageSettings.Message_Format.HTML_AND_TEXT Then
+					Mime1.ContentType = "multipart/alternative"
+				End If
+				Mime1.EncodeToString()
+				oNNTP.OtherHeaders &= Mime1.MessageHeadersString
+				oNNTP.ArticleText = Mime1.Message
+			End If
+
+			AddToLog("Posting """ & CurrentSubject & """ to " & oNNTP.CurrentGroup)
+			oNNTP.PostArticle()
+		Catch ex As Exception
+			' A refusal after the transfer was already logged by OnEndTransfer and OnPITrail.
+			If PostCount = iPostCountBefore Then
+				AddToLog("Post failed: " & ex.Message)
+				Call AddToPostLog(False, ex.Message)
+				Call GotoNextPost()
+			End If
+		End Try
+	End Sub
+
+	''' <summary>
+	''' Count random characters of the project's chosen kind, for subjects and message ends.
+	''' </summary>
+	Private Function GetRandomChars(ByVal Count As Integer, ByVal CharsType As ProjectSettings.RandomCharsType) As String
+		If Count <= 0 Then Return ""
+		If CharsType = ProjectSettings.RandomCharsType.NUMBERS Then
+			Return GeneratePassword(PassWordType.NUMBERS_ONLY, Count)
+		End If
+		Return GeneratePassword(PassWordType.CHARS_ONLY, Count)
+	End Function
+
+	''' <summary>
+	''' Posts the next article, or hands over to tmrDisconnect (disconnect after each post, or a
+	''' paused session) or to tmrDelayBetweenPosts (a delay between posts).
+	''' </summary>
+	Private Sub tmrPostArticle_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrPostArticle.Tick
+		tmrPostArticle.Enabled = False
+		If PostingPaused Or oProjectSettings.DisconnectAfterEachPost Then
+			tmrDisconnect.Enabled = True
+		ElseIf oProjectSettings.DelayBeftweenPosts > 0 Then
+			miDelayBetweenPostsCounter = 0
+			tmrDelayBetweenPosts.Enabled = True
+		Else
+			Call PostArticle()
+		End If
+	End Sub
+
+	''' <summary>
+	''' Ticks every second until the project's delay between posts (in milliseconds) has passed,
+	''' then posts on the open connection, or reconnects after a disconnect or a server switch.
+	''' </summary>
+	Private Sub tmrDelayBetweenPosts_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrDelayBetweenPosts.Tick
+		miDelayBetweenPostsCounter += 1
+		If miDelayBetweenPostsCounter * tmrDelayBetweenPosts.Interval < oProjectSettings.DelayBeftweenPosts Then Exit Sub
+		tmrDelayBetweenPosts.Enabled = False
+		miDelayBetweenPostsCounter = 0
+		If PostingPaused Then Exit Sub
+		If oNNTP.Connected And Not ConnectToDifferrentNewsServer Then
+			Call PostArticle()
+		Else
+			ConnectToDifferrentNewsServer = False
+			Call ReconnectToNewsServer()
+		End If
+	End Sub
+
+	' Failed reconnect attempts in a row, against Settings' MaxAttempts.
+	Private miReconnectAttempts As Short
+
+	''' <summary>
+	''' Connects again within a session, to the server loaded by LoadSettings, and goes on posting
+	''' once tmrReConnectStatus sees the connection. With auto-reconnect on, a failed attempt is
+	''' tried again after MinBetweenAttempts minutes, up to MaxAttempts times; otherwise the error
+	''' ends the session as a failed first connect does.
+	''' </summary>
+	Private Sub ReconnectToNewsServer()
+		If PostingPaused Then Exit Sub
+		sbStatus.Caption = "Connecting to: " & NewsServerAddress
+		AddToLog("Connecting to: " & NewsServerAddress)
+		Call ApplyNewsServerSettings()
+		Try
+			oNNTP.Connect()
+			miReconnectAttempts = 0
+			tmrReConnectStatus.Interval = 500
+		Catch ex As Exception
+			miReconnectAttempts += 1
+			If Not UseAutoReconnect Or miReconnectAttempts > MaxAttempts Then
+				miReconnectAttempts = 0
+				Call ResetFormControls()
+				MsgBox(ex.Message, MsgBoxStyle.Critical, "Error Connecting To News Server")
+				Exit Sub
+			End If
+			AddToLog("Reconnect attempt " & miReconnectAttempts & " of " & MaxAttempts & " failed: " & ex.Message)
+			tmrReConnectStatus.Interval = MinBetweenAttempts * 60000
+		End Try
+		tmrReConnectStatus.Enabled = True
+	End Sub
+
+	''' <summary>
+	''' Goes on posting once the reconnect is up, or tries to connect again when it is not.
+	''' </summary>
+	Private Sub tmrReConnectStatus_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrReConnectStatus.Tick
+		tmrReConnectStatus.Enabled = False
+		If oNNTP.Connected Then
+			sbStatus.Caption = "Connected to: " & NewsServerAddress
+			AddToLog("Connected to: " & NewsServerAddress)
+			Call PostArticle()
+		Else
+			Call ReconnectToNewsServer()
+		End If
 	End Sub
 
 #Region "NNTP Events "
@@ -799,6 +1014,32 @@ ErrorHandler:
 
 		Call SaveLogs()
 
+	End Sub
+
+	''' <summary>
+	''' Writes the session's finish time into the Last Run column and the LastRunTime of each
+	''' message that was posted, so the project list keeps it at close.
+	''' </summary>
+	Private Sub AddFinishedTimeStampToMessageList()
+		On Error Resume Next
+		Dim strFinished As String = GetTimeStamp()
+		Dim i As Integer
+		For Each oPosted As MessageSettings In oMessageSettings
+			For i = 0 To oProjects.Projects(ProjectListViewIndex).Messages.Count - 1
+				If Trim(oProjects.Projects(ProjectListViewIndex).Messages(i).MessageName) = Trim(oPosted.MessageName) Then
+					oProjects.Projects(ProjectListViewIndex).Messages(i).LastRunTime = strFinished
+					MessageDisplay1.lvMessages.Items(i).SubItems(3).Text = strFinished
+				End If
+			Next
+		Next
+	End Sub
+
+	''' <summary>
+	''' No .wav ships with the program, so the end of a session plays the system's sound.
+	''' </summary>
+	Private Sub PlayFinishedWav()
+		On Error Resume Next
+		System.Media.SystemSounds.Asterisk.Play()
 	End Sub
 
 #End Region

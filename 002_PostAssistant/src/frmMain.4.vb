@@ -65,6 +65,42 @@ ErrorHandel:
         MsgBox("yEncodeAttachments: " & Err.Description)
     End Sub
 
+    ''' <summary>
+    ''' yEnc-encodes the attachments of each message that asks for it, in as many parts as its size
+    ''' limit needs (one part without a limit), counts the session's posts and starts posting.
+    ''' </summary>
+    Private Sub LoadyEncodedAttachments()
+        Dim iMessage As Short
+        Dim lPartSize As Long
+        LoadedEncodedAttachments = True
+        For iMessage = 0 To oMessageSettings.Count - 1
+            With oMessageSettings(iMessage)
+                .yEncodedAttachments.Clear()
+                If .yEncodeAttachments Then
+                    Select Case .yEncodedFileSizeType
+                        Case MessageSettings.FILE_SIZE_TYPE.MEGABYTES : lPartSize = .yEncodedMaxFileSize * 1048576
+                        Case MessageSettings.FILE_SIZE_TYPE.KILOBYTES : lPartSize = .yEncodedMaxFileSize * 1024
+                        Case Else : lPartSize = .yEncodedMaxFileSize
+                    End Select
+                    For Each strFile As String In .Attachments
+                        If .LimitSizeyEncodedFiles And lPartSize > 0 Then
+                            yEncodeAttachments(iMessage, strFile, Math.Min(Short.MaxValue, Math.Ceiling(FileLen(strFile) / lPartSize)))
+                        Else
+                            yEncodeAttachments(iMessage, strFile)
+                        End If
+                    Next
+                End If
+            End With
+        Next
+        LoadedEncodedAttachments = False
+
+        TotalPostCount = 0
+        PostCount = 0
+        Call GetPostCount()
+        sbPostCount.Caption = "Posted: 0 Of " & TotalPostCount.ToString
+        Call StartReallyPosting()
+    End Sub
+
     Private Function GetTimeStamp() As String
         On Error Resume Next
         ' Both date and time strings follow the current culture's formats.
@@ -551,13 +587,13 @@ ErrorHandel:
     End Sub
 
     ''' <summary>
-    ''' Writes IsChecked as the inverse of the item's current Checked value. The message is found
-    ''' through the first selected index, not through ListViewIndex.
+    ''' Writes IsChecked as the inverse of the item's current Checked value for the message at
+    ''' ListViewIndex.
     ''' </summary>
     Private Sub MessageDisplay1_OnItemCheck(ByVal ListViewIndex As Integer) Handles MessageDisplay1.OnItemCheck
         On Error Resume Next
         Dim MessageIndex As Short
-        MessageIndex = MessageDisplay1.lvMessages.SelectedIndices(0)
+        MessageIndex = ListViewIndex
 
         If MessageDisplay1.lvMessages.Items(ListViewIndex).Checked = True Then
             oProjects.Projects(ProjectListViewIndex).Messages(MessageIndex).IsChecked = False

@@ -129,15 +129,18 @@ Namespace nsoftware.IPWorks
         Public ReadOnly Property Parts As New List(Of MIMEPart)
         Public Property Message As String = ""
         Public Property MessageHeadersString As String = ""
+        ''' <summary>The multipart type EncodeToString makes (multipart/mixed when not set).</summary>
+        Public Property ContentType As String = ""
 
         Public Sub ResetData()
             Parts.Clear()
             Message = ""
             MessageHeadersString = ""
+            ContentType = ""
         End Sub
 
         Public Sub EncodeToString()
-            Dim multipart As New MimeKit.Multipart("mixed")
+            Dim multipart As New MimeKit.Multipart(If(ContentType.StartsWith("multipart/"), ContentType.Substring(10), "mixed"))
             For Each p As MIMEPart In Parts
                 multipart.Add(p.ToEntity())
             Next
