@@ -772,6 +772,26 @@ Partial Public Class frmMain
         End Select
     End Sub
 
+    ''' <summary>
+    ''' Sets the clicked theme's skin (the name LoadTheme matches for its item), ticks that item and
+    ''' unticks the others. SaveTheme keeps it at close.
+    ''' </summary>
+    Private Sub mnuTheme_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) _
+        Handles mnuThemeCarmel.ItemClick, mnuThemeLilian.ItemClick, mnuThemeOffice2007Blue.ItemClick, _
+        mnuThemeOffice2007Black.ItemClick, mnuThemeOffice2007Silver.ItemClick, mnuThemeBlack.ItemClick, _
+        mnuThemeBlue.ItemClick, mnuThemeTheAsphaltWorld.ItemClick, mnuThemeiMaginary.ItemClick
+        On Error Resume Next
+        Dim ThemeItems() As BarCheckItem = {mnuThemeCarmel, mnuThemeLilian, mnuThemeOffice2007Blue, mnuThemeOffice2007Black, _
+            mnuThemeOffice2007Silver, mnuThemeBlack, mnuThemeBlue, mnuThemeTheAsphaltWorld, mnuThemeiMaginary}
+        Dim ThemeNames() As String = {"Carmel", "Lilian", "Office 2007 Blue", "Office 2007 Black", _
+            "Office 2007 Silver", "Black", "Blue", "The Asphalt World", "iMaginary"}
+
+        For i As Integer = 0 To ThemeItems.Length - 1
+            ThemeItems(i).Checked = ThemeItems(i) Is e.Item
+            If ThemeItems(i) Is e.Item Then Me.DefaultLookAndFeel1.LookAndFeel.SetSkinStyle(ThemeNames(i))
+        Next
+    End Sub
+
 #End Region
 
 #Region "Load Message Preview"
@@ -888,6 +908,79 @@ Partial Public Class frmMain
         End Try
 
         MsgBox(y.ToString)
+    End Sub
+
+    ''' <summary>
+    ''' Opens Help.chm from the startup folder, as frmMessage.RunHelp does.
+    ''' </summary>
+    Private Sub mnuUserManual_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuUserManual.ItemClick, tbHelp.ItemClick
+        On Error Resume Next
+        Help.ShowHelp(Me, Application.StartupPath + "\Help.chm")
+    End Sub
+
+    Private Sub mnuOrderInfo_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuOrderInfo.ItemClick
+        On Error Resume Next
+        Process.Start("http://vendor.example/purchase.aspx")
+    End Sub
+
+    Private Sub mnuHomePage_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuHomePage.ItemClick, tbHome.ItemClick
+        On Error Resume Next
+        System.Diagnostics.Process.Start("http://vendor.example/VisitWebsite.aspx")
+    End Sub
+
+    ''' <summary>
+    ''' Shows the operating system as VistaDHMLInstallerHelper names it (nothing off Windows),
+    ''' with the version the framework reports.
+    ''' </summary>
+    Private Sub mnuSystemInformation_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuSystemInformation.ItemClick
+        MsgBox("Operating System: " & VistaDHMLInstallerHelper.modMain.OS_Version() & vbNewLine _
+            & "Version: " & Environment.OSVersion.ToString, MsgBoxStyle.Information, "System Information")
+    End Sub
+
+    ''' <summary>
+    ''' Tools > yEnc File Encoder: encodes the chosen file as one yEnc part and saves the text where
+    ''' the user chooses. Cancel at either dialog does nothing.
+    ''' </summary>
+    Private Sub mnuyEncoding_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuyEncoding.ItemClick
+        On Error GoTo ErrorHandler
+        If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
+        SaveFileDialog1.FileName = Path.GetFileNameWithoutExtension(OpenFileDialog1.FileName) & ".yenc"
+        If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
+
+        Dim yEncodedParts() As String = oYenc.Encode(OpenFileDialog1.FileName, 80, 1, Yenc.yencVersion.Version1_1)
+        ' Each character of a part stands for one byte.
+        File.WriteAllText(SaveFileDialog1.FileName, yEncodedParts(0), System.Text.Encoding.GetEncoding(28591))
+        sbProgressBar1.EditValue = 0
+        Exit Sub
+ErrorHandler:
+        MsgBox("yEncoding: " & Err.Description)
+    End Sub
+
+    Private WithEvents tmrSchedule As New System.Windows.Forms.Timer With {.Interval = 1000}
+    Private ScheduledStart As Date
+
+    ''' <summary>
+    ''' Schedule: asks for the date and time to start, refuses one that is not a date or is past,
+    ''' and at that time starts Send All.
+    ''' </summary>
+    Private Sub BarLargeButtonItem2_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarLargeButtonItem2.ItemClick
+        Dim strStart As String = InputBox("Start posting all messages at (date and time):", "Schedule", Now.AddHours(1).ToString)
+        If strStart = "" Then Exit Sub
+
+        If Not IsDate(strStart) OrElse CDate(strStart) <= Now Then
+            MsgBox("Enter a date and time that is still to come.", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+
+        ScheduledStart = CDate(strStart)
+        tmrSchedule.Enabled = True
+        AddToLog("Posting scheduled for: " & ScheduledStart.ToString)
+    End Sub
+
+    Private Sub tmrSchedule_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrSchedule.Tick
+        If Now < ScheduledStart Then Exit Sub
+        tmrSchedule.Enabled = False
+        tbSendAllMessages_ItemClick(tbSendAllMessages, Nothing)
     End Sub
 
     ''' <summary>
