@@ -169,7 +169,7 @@ Public Class frmExtendedPreview
         Dim myF As String = GetImageFormat(picPath).ToString
         SF1.InitialDirectory = picPath
         SF1.FileName = GetSlash(picPath)
-        SF1.FilterIndex = Switch(myF = "Jpeg", 1, myF = "Bmp", 2, myF = "Gif", 3, myF = "Tiff", 4, myF = "Png", 5, myF = "Icon", 6)
+        SF1.FilterIndex = Interaction.Switch(myF = "Jpeg", 1, myF = "Bmp", 2, myF = "Gif", 3, myF = "Tiff", 4, myF = "Png", 5, myF = "Icon", 6)
         If SF1.ShowDialog = DialogResult.OK Then
             ' Saves the image object itself, so rotations and flips are written, but zoom and fit
             ' sizes, which only change the box, are not.

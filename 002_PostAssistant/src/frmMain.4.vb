@@ -29,7 +29,7 @@ Partial Public Class frmMain
         On Error GoTo ErrorHandel
         ' Timer gives seconds since midnight as a Double, so yEndTime minus yStartTime is the
         ' encode time passed to GetTimeFromSeconds.
-        Dim yStartTime As Double = Timer
+        Dim yStartTime As Double = DateAndTime.Timer
         Dim sFileName As String = FileName
         ' Keeps only the text after the last backslash, so "C:\files\a.bin" gives "a.bin". With no
         ' backslash, LastIndexOf returns -1 and Substring(0) keeps the whole name.
@@ -44,7 +44,7 @@ Partial Public Class frmMain
         ' SplitCount is passed straight through. The returned array's length is what the log line
         ' reports as the number of encoded parts.
         yEncodedFileParts = oYenc.Encode(FileName, 80, SplitCount, Yenc.yencVersion.Version1_1)
-        Dim yEndTime As Double = Timer
+        Dim yEndTime As Double = DateAndTime.Timer
 
         For Each f As String In yEncodedFileParts
             yEnoodedAttachmentParts.Add(f)
