@@ -75,6 +75,16 @@ Namespace DevExpress.XtraEditors
                 Return mProperties
             End Get
         End Property
+
+        ' An index outside the items selects nothing, as the editor does, instead of throwing.
+        Public Overrides Property SelectedIndex As Integer
+            Get
+                Return MyBase.SelectedIndex
+            End Get
+            Set(ByVal value As Integer)
+                MyBase.SelectedIndex = If(value >= 0 AndAlso value < Items.Count, value, -1)
+            End Set
+        End Property
     End Class
 
 End Namespace
