@@ -224,6 +224,11 @@ Namespace DevExpress.XtraBars
             End Get
         End Property
 
+        ''' <summary>A click on the item, as on its first shown link.</summary>
+        Public Sub PerformClick()
+            PerformClick(If(mViews.Count > 0, CType(mViews(0).Tag, LinkView).Manager, Nothing))
+        End Sub
+
         ''' <summary>A click on a shown link; a disabled item takes none.</summary>
         Friend Sub PerformClick(ByVal manager As BarManager)
             If mEnabled Then OnClick(manager)
