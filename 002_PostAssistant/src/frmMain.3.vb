@@ -561,15 +561,20 @@ Partial Public Class frmMain
 		Dim i As Integer
 
 		Try
+			CurrentSubject = GetRandomChars(oProjectSettings.RandomCharsPrependSubject, oProjectSettings.RandomCharsSubjectType) _
+				& oMessage.SubjectList(miSubjectListIndex) & GetRandomChars(oProjectSettings.RandomCharsAppendSubject, oProjectSettings.RandomCharsSubjectType)
+			oNNTP.ArticleSubject = CurrentSubject
+
 			If oMessage.UseCustomGroupList = True Then
 				oNNTP.CurrentGroup = oMessage.SelectedGroupsList(miGroupIndex)
 			Else
 				oNNTP.CurrentGroup = oProjectSettings.SelectedGroupsList(miGroupIndex)
 			End If
 
-			CurrentSubject = GetRandomChars(oProjectSettings.RandomCharsPrependSubject, oProjectSettings.RandomCharsSubjectType) _
-				& oMessage.SubjectList(miSubjectListIndex) & GetRandomChars(oProjectSettings.RandomCharsAppendSubject, oProjectSettings.RandomCharsSubjectType)
-			oNNTP.ArticleSubject = CurrentSubject
+			AddToLog("Posting """ & CurrentSubject & """ to " & oNNTP.CurrentGroup)
+			' Stopped while connecting or meanwhile (AddToLog lets the form take clicks): drop the
+			' connection before any cursor moves; Send posts this article then.
+			If PostingPaused Then tmrDisconnect.Enabled = True : Exit Sub
 
 			' Custom senders are used in turn, one per post.
 			If oMessage.UseCustomeSendersList = True AndAlso oMessage.SendersList.Count > 0 Then
@@ -652,7 +657,6 @@ Partial Public Class frmMain
 				oNNTP.ArticleText = Mime1.Message
 			End If
 
-			AddToLog("Posting """ & CurrentSubject & """ to " & oNNTP.CurrentGroup)
 			oNNTP.PostArticle()
 		Catch ex As Exception
 			' A refusal after the transfer was already logged by OnEndTransfer and OnPITrail.
@@ -700,7 +704,7 @@ Partial Public Class frmMain
 		If miDelayBetweenPostsCounter * tmrDelayBetweenPosts.Interval < oProjectSettings.DelayBeftweenPosts Then Exit Sub
 		tmrDelayBetweenPosts.Enabled = False
 		miDelayBetweenPostsCounter = 0
-		If PostingPaused Then Exit Sub
+		If PostingPaused Then tmrDisconnect.Enabled = True : Exit Sub
 		If oNNTP.Connected And Not ConnectToDifferrentNewsServer Then
 			Call PostArticle()
 		Else

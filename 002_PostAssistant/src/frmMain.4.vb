@@ -73,6 +73,7 @@ ErrorHandel:
         Dim iMessage As Short
         Dim lPartSize As Long
         LoadedEncodedAttachments = True
+        sbProgressBar1.Visibility = DevExpress.XtraBars.BarItemVisibility.Always
         For iMessage = 0 To oMessageSettings.Count - 1
             With oMessageSettings(iMessage)
                 .yEncodedAttachments.Clear()
@@ -94,11 +95,14 @@ ErrorHandel:
         Next
         LoadedEncodedAttachments = False
 
+        ' A Stop while encoding survives GetPostCount's reset; Send then starts the posting.
+        Dim bStopped As Boolean = PostingPaused
         TotalPostCount = 0
         PostCount = 0
         Call GetPostCount()
+        PostingPaused = bStopped
         sbPostCount.Caption = "Posted: 0 Of " & TotalPostCount.ToString
-        Call StartReallyPosting()
+        If Not PostingPaused Then Call StartReallyPosting()
     End Sub
 
     Private Function GetTimeStamp() As String
@@ -855,7 +859,6 @@ ErrorHandel:
         ' The loop runs until FinishedCountingPosts becomes True, and no statement in this loop
         ' body sets it.
         While FinishedCountingPosts = False
-            GotoNextPostCount()
             If oMessageSettings(miMessageIndex).Attachments.Count > 0 Then
                 ' When every attachment goes with each post, the attachment indexes are not
                 ' advanced here.
@@ -896,6 +899,9 @@ SkipToNextAttachment:
             End If
 
 SkipAttachmentPostCounting:
+            ' Counted after this post's attachment cursors moved, as PostArticle moves them
+            ' before GotoNextPost.
+            GotoNextPostCount()
         End While
 
         'reset the counter
