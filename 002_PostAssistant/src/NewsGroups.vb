@@ -374,6 +374,7 @@ Public Class NewsGroups
 
             lvGroups.EndUnboundLoad()
             Me.Cursor = Cursors.Default
+            lblNewsgroupCount.Text = lvGroups.Nodes.Count
         Catch ex As Exception
             MsgBox(Err.ToString)
         End Try
@@ -614,6 +615,7 @@ Public Class NewsGroups
 
             Me.lvSelectedGroups.EndUpdate()
             Me.Cursor = Cursors.Default
+            Me.lblSelectedGroupsCount.Text = lvSelectedGroups.Nodes.Count
         Catch ex As Exception
             Me.Cursor = Cursors.Default
             MsgBox(Err.ToString)

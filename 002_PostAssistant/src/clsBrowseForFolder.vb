@@ -149,7 +149,15 @@ Public Class clsBrowseForFolder
             .StartLocation = mStartLocation
             ' The returned DialogResult is not read, so mFilename is overwritten with
             ' DirectoryPath however the dialog was closed.
-            .ShowDialog()
+            Try
+                .ShowDialog()
+            Catch ex As NotImplementedException
+                ' Mono's FolderBrowser has no dialog: the Windows Forms folder dialog asks instead.
+                Dim dlgMono As New FolderBrowserDialog With {.Description = mDescription}
+                dlgMono.ShowDialog()
+                mFilename = dlgMono.SelectedPath
+                Exit Sub
+            End Try
             'Assign the result to mFilename
             mFilename = .DirectoryPath
         End With

@@ -252,9 +252,9 @@ Partial Public Class frmMain
 
             'delete all messages that belong to this project
             For i = 0 To oProjects.Projects(SelectedIndex).Messages.Count - 1
-                ' Each message file is named "<MessageName>.ini". If a file is already gone, On
+                ' Each message file is named "<MessageName>.ini" (trimmed). If a file is already gone, On
                 ' Error Resume Next skips it and the loop continues.
-                FileSystem.Kill(Application.StartupPath & "\" & oProjects.Projects(SelectedIndex).Messages(i).MessageName & ".ini")
+                FileSystem.Kill(Application.StartupPath & "\" & Trim(oProjects.Projects(SelectedIndex).Messages(i).MessageName) & ".ini")
             Next
 
             oProjects.Projects.RemoveAt(SelectedIndex)
@@ -335,7 +335,7 @@ Partial Public Class frmMain
             'delete the ini file
             SelectedIndex = MessageDisplay1.lvMessages.SelectedIndices(0)
 
-            FileSystem.Kill(Application.StartupPath & "\" & MessageDisplay1.lvMessages.Items(SelectedIndex).Text & ".ini")
+            FileSystem.Kill(Application.StartupPath & "\" & Trim(MessageDisplay1.lvMessages.Items(SelectedIndex).Text) & ".ini")
 
             MessageDisplay1.lvMessages.Items.RemoveAt(SelectedIndex)
 
@@ -444,11 +444,8 @@ Partial Public Class frmMain
                     CurrentMessage.ProjectName = ProjectsDisplay1.lvProjects.Items(ProjectListViewIndex).Text
 
 
-                    ' The new message goes into the shared MessagesShared list, which is then
-                    ' assigned as the current project's Messages. This relies on MessagesShared
-                    ' holding the current project's messages, which LoadProjects sets up.
-                    ProjectLists.Project.MessagesShared.Add(CurrentMessage)
-                    oProjects.Projects(ProjectListViewIndex).Messages = ProjectLists.Project.MessagesShared
+                    ' The new message goes into the current project's own Messages list.
+                    oProjects.Projects(ProjectListViewIndex).Messages.Add(CurrentMessage)
 
                     'update the postcount in the projects listview
                     ProjectsDisplay1.lvProjects.Items(ProjectListViewIndex).SubItems(4).Text = NewItemIndex.ToString
@@ -597,8 +594,6 @@ Partial Public Class frmMain
         oProjects = DeserializeProjectListSettings(strFile)
         If oProjects.Projects.Count = 0 Then Exit Sub
 
-        ' Points the shared message list at the current project's messages, which AddMessage
-        ' depends on.
         ProjectLists.Project.MessagesShared = oProjects.Projects(ProjectListViewIndex).Messages
 
 

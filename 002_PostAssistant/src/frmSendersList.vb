@@ -19,7 +19,7 @@ Public Class frmSendersList
     gSenderList.Clear()
 
     ' Blank lines have no "<" and are dropped by the format check.
-    Dim arrSenders() As String = Split(Me.txtSubjectList.Text, vbNewLine)
+    Dim arrSenders() As String = Me.txtSubjectList.Lines
     For i As Integer = 0 To arrSenders.Length - 1
       If IsValidSenderListFormat(arrSenders(i)) = True Then
         gSenderList.Add(arrSenders(i))

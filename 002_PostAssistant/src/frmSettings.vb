@@ -388,10 +388,9 @@ Public Class frmSettings
         'creates a new news server config form and then launches it in
         'add new server mode:
         AddNewsServer()
-        ' Runs before the reload while the combo still holds the old items, so its enable/disable
-        ' branch reflects the list before the addition.
-        ResetFormFields()
         LoadNewsServers()
+        ' Runs after the reload, so its enable/disable branch reflects the list with the addition.
+        ResetFormFields()
         'select the last item in the news servers combo:
         On Error Resume Next
         ' Picks the last item, which fires SelectedIndexChanged and loads that server into the

@@ -27,7 +27,7 @@ Public Class frmSubjectList
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
 
         frmMessage.CanceledSubjectListSave = False
-        gSubjectList = Me.txtSubjectList.Text
+        gSubjectList = Join(Me.txtSubjectList.Lines, vbCrLf)
         Me.Close()
 
     End Sub
