@@ -943,7 +943,13 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub mnuyEncoding_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuyEncoding.ItemClick
         On Error GoTo ErrorHandler
+        ' The dialogs are shared with Backup and Restore Settings, which leave their own title, filter and name.
+        OpenFileDialog1.Title = "Select File to yEncode"
+        OpenFileDialog1.Filter = "All Files|*.*"
+        OpenFileDialog1.FileName = ""
         If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
+        SaveFileDialog1.Title = "Save yEncoded File"
+        SaveFileDialog1.Filter = "yEnc Files|*.yenc"
         SaveFileDialog1.FileName = Path.GetFileNameWithoutExtension(OpenFileDialog1.FileName) & ".yenc"
         If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
 
