@@ -41,6 +41,8 @@ Public Class ModalDialogs
     End Function
 
     Private Sub Ticker_Tick(sender As Object, e As EventArgs) Handles Ticker.Tick
+        ' A form shown again (Mono keeps one form per file dialog) is answered again.
+        Handled.RemoveWhere(Function(h) Not h.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Not f.Modal OrElse Not f.Visible OrElse Handled.Contains(f) Then Continue For
             Handled.Add(f)
