@@ -79,7 +79,7 @@ Partial Friend Class NntpReadDemo
             txtMessage.Text = ""
             Nntp1.CurrentArticle = lvwArticles.SelectedItems(0).Text
             txtMessage.Text = ""
-            Nntp1.LocalFile = "c:\art.txt"
+            Nntp1.LocalFile = IO.Path.GetTempPath() & "art.txt"
             Try
                 Nntp1.FetchArticle()
             Catch ex As System.Exception
@@ -170,6 +170,7 @@ Partial Friend Class NntpReadDemo
 
         Nntp1.ArticleFrom = myCompose.tbFrom.Text
         Nntp1.ArticleSubject = myCompose.tbSubject.Text
+        Nntp1.ArticleReferences = ""
         Nntp1.PostArticle()
         MessageBox.Show("Message Sent")
         myCompose = Nothing
@@ -193,6 +194,7 @@ Partial Friend Class NntpReadDemo
         Nntp1.ArticleFrom = myCompose.tbFrom.Text
         Nntp1.ArticleText = myCompose.tbBody.Text
         Nntp1.ArticleSubject = myCompose.tbSubject.Text
+        Nntp1.OtherHeaders = ""
         ' The selected row index looks up both hashtables. When the article has no References, its
         ' own Message-ID is used. Otherwise its References value is passed on as it is.
         If myArticleRefs.Item(lvwArticles.SelectedItems(0).Index) = "" Then

@@ -688,6 +688,16 @@ ErrorHandel:
 #End Region
 
     Private Sub mnuLogsSavePostProgressLogs_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLogsSavePostProgressLogs.ItemClick
+        On Error Resume Next
+        If lvPostProgress.Nodes.Count = 0 Then
+            MsgBox("There are no post progress logs!", MsgBoxStyle.Information)
+            Exit Sub
+        End If
+
+        SaveFileDialog1.Title = "Save Post Progress Logs"
+        SaveFileDialog1.Filter = "CSV Files|*.csv"
+        SaveFileDialog1.FileName = "Post Progress " & GetFileTimeStamp() & ".csv"
+        If SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then Save_Post_Progress_Logs(SaveFileDialog1.FileName)
     End Sub
 
     Private Sub mnuLogsPrintPostProgressLogs_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLogsPrintPostProgressLogs.ItemClick
@@ -779,15 +789,15 @@ ErrorHandel:
     End Sub
 
     ''' <summary>
-    ''' Exports every post-progress node as one CSV row, with a header line first, when
-    ''' LogPostProgress is on and there are rows.
+    ''' Exports every post-progress node as one CSV row, with a header line first, when there are
+    ''' rows: into sFullPath when given (the Save menu item), else into the log folder when
+    ''' LogPostProgress is on.
     ''' </summary>
-    Private Sub Save_Post_Progress_Logs()
+    Private Sub Save_Post_Progress_Logs(Optional ByVal sFullPath As String = "")
         On Error Resume Next
-        If Not Settings.LogPostProgress Then Exit Sub
+        If Not Settings.LogPostProgress And sFullPath = "" Then Exit Sub
         If lvPostProgress.Nodes.Count = 0 Then Exit Sub
 
-        Dim sFullPath As String
         Dim sCSVline As String
         Dim sLogFolderPath As String
         If Settings.LogFolderPath.EndsWith("\") Then
@@ -797,7 +807,7 @@ ErrorHandel:
         End If
 
         Dim sFileName As String = GetFileTimeStamp()
-        sFullPath = sLogFolderPath & "Post Progress " & sFileName & ".csv"
+        If sFullPath = "" Then sFullPath = sLogFolderPath & "Post Progress " & sFileName & ".csv"
 
         Dim swr As New IO.StreamWriter(sFullPath, False)
 

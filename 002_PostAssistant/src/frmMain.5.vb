@@ -101,9 +101,9 @@ Partial Public Class frmMain
         Try
             ' Settings are loaded only when the path is still empty, and the path is then checked
             ' again.
-            If Settings.LogFolderPath.Length = 0 Then Settings.LoadSettings(LoadSettingsToLoad.LoadSettingsOnly)
+            If Len(Settings.LogFolderPath) = 0 Then Settings.LoadSettings(LoadSettingsToLoad.LoadSettingsOnly)
 
-            If Settings.LogFolderPath.Length = 0 Then
+            If Len(Settings.LogFolderPath) = 0 Then
                 MsgBox("The log output folder hasn't been configured!", MsgBoxStyle.Exclamation)
             Else
                 ' Starting a process with a folder path opens that folder in the Windows shell.

@@ -227,11 +227,12 @@ Namespace DevExpress.XtraTreeList
                 x += CSng(bounds.Width * Math.Max(col.Width, 1) / Math.Max(totalWidth, 1))
             Next
             lefts.Add(bounds.Right)
-            Using headerFont As New Font(Font, FontStyle.Bold)
+            ' NoClip: Mono's printer pages clip away text drawn in a box; the trimming keeps each cell in its column.
+            Using headerFont As New Font(Font, FontStyle.Bold), cell As New StringFormat(StringFormatFlags.NoClip) With {.Trimming = StringTrimming.EllipsisCharacter}
                 Dim lineHeight As Single = headerFont.GetHeight(e.Graphics) + 2
                 Dim y As Single = bounds.Top
                 For i As Integer = 0 To Columns.Count - 1
-                    e.Graphics.DrawString(Columns(i).Text, headerFont, Brushes.Black, New RectangleF(lefts(i), y, lefts(i + 1) - lefts(i), lineHeight))
+                    e.Graphics.DrawString(Columns(i).Text, headerFont, Brushes.Black, New RectangleF(lefts(i), y, lefts(i + 1) - lefts(i), lineHeight), cell)
                 Next
                 y += lineHeight
                 e.Graphics.DrawLine(Pens.Black, bounds.Left, y, bounds.Right, y)
@@ -239,7 +240,7 @@ Namespace DevExpress.XtraTreeList
                 Do While mPrintRow < Items.Count AndAlso y + lineHeight <= bounds.Bottom
                     Dim row As ListViewItem = Items(mPrintRow)
                     For i As Integer = 0 To Math.Min(Columns.Count, row.SubItems.Count) - 1
-                        e.Graphics.DrawString(row.SubItems(i).Text, Font, Brushes.Black, New RectangleF(lefts(i), y, lefts(i + 1) - lefts(i), lineHeight))
+                        e.Graphics.DrawString(row.SubItems(i).Text, Font, Brushes.Black, New RectangleF(lefts(i), y, lefts(i + 1) - lefts(i), lineHeight), cell)
                     Next
                     y += lineHeight
                     mPrintRow += 1
