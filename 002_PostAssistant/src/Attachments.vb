@@ -399,7 +399,7 @@ Public Class Attachments
         mnuViewLargeIcon.Checked = False
         mnuViewThumbnail.Checked = True
     End Sub
-    Private Sub lvAttachments_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lvAttachments_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvAttachments.DoubleClick
         ShowPreview()
     End Sub
     ''' <summary>
@@ -434,13 +434,13 @@ Public Class Attachments
     Private Function RemoveIllegalCharacters(ByVal fname As String) As String
         On Error Resume Next
         Dim FileName2 As String = Replace(fname, "/", "", 1, fname.Length)
-        FileName2 = Replace(fname, "\", "", 1, fname.Length)
-        FileName2 = Replace(fname, ":", "", 1, fname.Length)
-        FileName2 = Replace(fname, "*", "", 1, fname.Length)
-        FileName2 = Replace(fname, "?", "", 1, fname.Length)
-        FileName2 = Replace(fname, "<", "", 1, fname.Length)
-        FileName2 = Replace(fname, ">", "", 1, fname.Length)
-        FileName2 = Replace(fname, "|", "", 1, fname.Length)
+        FileName2 = Replace(FileName2, "\", "", 1, fname.Length)
+        FileName2 = Replace(FileName2, ":", "", 1, fname.Length)
+        FileName2 = Replace(FileName2, "*", "", 1, fname.Length)
+        FileName2 = Replace(FileName2, "?", "", 1, fname.Length)
+        FileName2 = Replace(FileName2, "<", "", 1, fname.Length)
+        FileName2 = Replace(FileName2, ">", "", 1, fname.Length)
+        FileName2 = Replace(FileName2, "|", "", 1, fname.Length)
         Return FileName2
     End Function
     ''' <summary>
@@ -799,7 +799,7 @@ ErrorHandler:
     Private Sub lvAttachments_DoubleClick1(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ShowPreview()
     End Sub
-    Private Sub lvAttachments_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub lvAttachments_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles lvAttachments.KeyDown
         On Error Resume Next
         ' The Delete key removes the selected detail rows after a Yes answer, walking the
         ' selection backwards like RemoveSelectedAttachments.
@@ -818,7 +818,7 @@ ErrorHandler:
     ''' <summary>
     ''' Keeps lvThumbnailView over lvAttachments, with the same width.
     ''' </summary>
-    Private Sub lvAttachments_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lvAttachments_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvAttachments.Resize
         On Error Resume Next
         lvThumbnailView.Top = lvAttachments.Top
         lvThumbnailView.Height = Me.Height - 115

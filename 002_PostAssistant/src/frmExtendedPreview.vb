@@ -294,11 +294,11 @@ Public Class frmExtendedPreview
             End If
             While ListViewIndex >= 0
                 If IsSupportedPictureFormat(.Items(ListViewIndex).SubItems(1).Text) = True Then
-                    tbNext.Enabled = False
+                    tbBack.Enabled = False
                     Me.Cursor = Cursors.WaitCursor
                     LoadPic(.Items(ListViewIndex).SubItems(1).Text)
                     Me.Cursor = Cursors.Default
-                    tbNext.Enabled = True
+                    tbBack.Enabled = True
                     Exit Sub
                 Else
                     If ListViewIndex >= 0 Then

@@ -1039,11 +1039,11 @@ ErrorHandler:
 	End Sub
 
 	''' <summary>
-	''' No .wav ships with the program, so the end of a session plays the system's sound.
+	''' No .wav ships with the program, so the end of a session beeps.
 	''' </summary>
 	Private Sub PlayFinishedWav()
 		On Error Resume Next
-		System.Media.SystemSounds.Asterisk.Play()
+		Beep()
 	End Sub
 
 #End Region

@@ -880,6 +880,8 @@ ErrorHandel:
                 ' inside it. The variable i is used only to read the file path.
                 For i As Integer = miAttachmentIndex To (miAttachmentIndex + oMessageSettings(miMessageIndex).NumberOfAttachmentsWithEachPost) - 1
                     If Not IO.File.Exists(oMessageSettings(miMessageIndex).Attachments.Item(i)) Then
+                        ' Posting steps past a missing file, so the count does too.
+                        miAttachmentIndex += 1
                         GoTo SkipToNextAttachment
                     End If
                     If oMessageSettings(miMessageIndex).yEncodeAttachments = True Then

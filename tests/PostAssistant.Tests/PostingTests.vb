@@ -151,6 +151,24 @@ Public Class PostingTests
     End Sub
 
     <Fact>
+    Public Sub AMissingAttachmentFileIsSkippedAndPostingEnds()
+        Dim tag As String = Guid.NewGuid().ToString("N")
+        Dim kept As String = IO.Path.GetTempFileName(), gone As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(kept, "kept")
+        IO.File.Delete(gone)
+        Dim m As MessageSettings = Message(tag, "Skip")
+        m.Attachments.AddRange({kept, gone})
+        m.NumberOfAttachmentsWithEachPost = 1
+        Using s As New PostingSession(Project("local.test"), {m}, tag)
+            s.Main.tbSendAllMessages.PerformClick()
+            s.WaitForFinish()
+            Assert.Equal("Posted: 2 Of 2", s.Main.sbPostCount.Caption)
+            Assert.Equal(1, s.Articles("local.test").Where(Function(a) a.Contains("filename=" & IO.Path.GetFileName(kept))).Count())
+        End Using
+        IO.File.Delete(kept)
+    End Sub
+
+    <Fact>
     Public Sub AnUnregisteredSessionPausesAfterFivePosts()
         Dim tag As String = Guid.NewGuid().ToString("N")
         Dim m As MessageSettings = Message(tag, "Limit")

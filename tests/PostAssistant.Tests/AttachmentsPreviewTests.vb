@@ -1,0 +1,152 @@
+Imports System.Drawing
+Imports System.Drawing.Imaging
+Imports System.Linq
+Imports System.Reflection
+Imports Post_Assistant
+Imports PostAssistant.Tests.ProgramFolder
+
+' The message form's attachments, the picture preview it opens and its HTML editor, through a
+' message added from the main window.
+Public Class AttachmentsPreviewTests
+
+    ''' <summary>Three pictures in a new folder, the one Add File opens in: a.png 300x200, b.jpg 200x200, c.bmp 150x250.</summary>
+    Private Shared Function Pictures() As String()
+        Dim folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
+        Dim made As New List(Of String)
+        For Each p In {Tuple.Create("a.png", 300, 200, ImageFormat.Png), Tuple.Create("b.jpg", 200, 200, ImageFormat.Jpeg), Tuple.Create("c.bmp", 150, 250, ImageFormat.Bmp)}
+            Using b As New Bitmap(p.Item2, p.Item3)
+                b.Save(Path.Combine(folder, p.Item1), p.Item4)
+            End Using
+            made.Add(Path.Combine(folder, p.Item1))
+        Next
+        ' Add File opens where the last file was added: here (not a folder of many pictures, which Mono's dialog is slow to draw).
+        SaveRegistrySetting("PostAssistant", "Settings", "AttachmentFolderStartDir", folder)
+        Return made.ToArray()
+    End Function
+
+    Private Shared Function MainWithAProject() As frmMain
+        Dim main As frmMain = Restart(Nothing)
+        AddProject(main, Sub(p) p.txtProjectName.Text = "P")
+        SelectRow(main.ProjectsDisplay1.lvProjects, 0)
+        Return main
+    End Function
+
+    ''' <summary>Messages > Add: a message named M whose form the steps fill after adding the files on the Attachments tab with Attach > Add File.</summary>
+    Private Shared Sub AddMessage(main As frmMain, dialogs As ModalDialogs, files() As String, steps As Action(Of frmMessage))
+        AnswerFileDialog(dialogs, files)
+        dialogs.OnForm(Of frmMessage)(Sub(m) m.BeginInvoke(New MethodInvoker(Sub()
+            m.txtMessageName.Text = "M"
+            m.cboSubjectList.Text = "Subject"
+            m.tabMessageSettings.SelectedTabPageIndex = 2
+            For Each f As String In files
+                m.Attachments1.tbAttachAddFile.PerformClick()
+                Pump(0.2)
+            Next
+            steps(m)
+        End Sub)))
+        main.MessageDisplay1.BarButtonItem1.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub AttachmentsAddMoveAndRemoveAndTheListIsSavedWithTheMessage()
+        Dim pics() As String = Pictures()
+        Dim seen As New List(Of String)
+        Using New ProgramFolder()
+            Dim main As frmMain = MainWithAProject()
+            Using dialogs As New ModalDialogs("Yes")
+                AddMessage(main, dialogs, pics, Sub(m)
+                    Dim a As Attachments = m.Attachments1
+                    seen.Add(String.Join(",", a.lvAttachments.Items.Cast(Of ListViewItem).Select(Function(i) Path.GetFileName(i.SubItems(1).Text))) & "|" & a.sbAttachmentCount.Caption)
+                    SelectRow(a.lvAttachments, 2)
+                    a.tbMoveUp.PerformClick()
+                    SelectRow(a.lvAttachments, 0)
+                    a.tbMoveDown.PerformClick()
+                    seen.Add(String.Join(",", a.AttachmentList.Select(Function(f) Path.GetFileName(f))))
+                    ' The Delete key on the list, confirmed, removes the selected rows.
+                    SelectRow(a.lvAttachments, 2)
+                    Raise(a.lvAttachments, "OnKeyDown", New KeyEventArgs(Keys.Delete))
+                    seen.Add(String.Join(",", a.AttachmentList.Select(Function(f) Path.GetFileName(f))) & "|" & a.sbAttachmentCount.Caption)
+                    m.tbSaveMessage.PerformClick()
+                End Sub)
+                Assert.Equal({"a.png,b.jpg,c.bmp|Attachments: 3", "c.bmp,a.png,b.jpg", "c.bmp,a.png|Attachments: 2"}, seen)
+                Assert.Equal({pics(2), pics(0)}, ProjectSerializer.Deserialize(Beside("M.ini")).Attachments)
+            End Using
+        End Using
+        Directory.Delete(Path.GetDirectoryName(pics(0)), True)
+    End Sub
+
+    <Fact>
+    Public Sub APictureDoubleClickedGoesBackAndNextThenRotatedAndSavedOverItsFile()
+        Dim pics() As String = Pictures()
+        Dim shown As New List(Of String)
+        Using New ProgramFolder()
+            Dim main As frmMain = MainWithAProject()
+            Using dialogs As New ModalDialogs()
+                dialogs.OnForm(Of frmExtendedPreview)(Sub(f) f.BeginInvoke(New MethodInvoker(Sub()
+                    shown.Add(Path.GetFileName(f.sbPicName.Caption))
+                    For Each b In {f.tbBack, f.tbNext, f.tbNext, f.tbNext, f.tbBack, f.tbNext}
+                        b.PerformClick()
+                        shown.Add(Path.GetFileName(f.sbPicName.Caption))
+                    Next
+                    f.mnu90CW.PerformClick()
+                    f.tbSave.PerformClick()
+                    f.Close()
+                End Sub)))
+                AddMessage(main, dialogs, pics, Sub(m)
+                    SelectRow(m.Attachments1.lvAttachments, 0)
+                    Raise(m.Attachments1.lvAttachments, "OnDoubleClick", EventArgs.Empty)
+                    m.tbCancel.PerformClick()
+                End Sub)
+                Assert.Equal({"a.png", "a.png", "b.jpg", "c.bmp", "c.bmp", "b.jpg", "c.bmp"}, shown)
+                Assert.Empty(dialogs.Texts)
+            End Using
+        End Using
+        Using saved As Image = Image.FromFile(pics(2))
+            Assert.Equal("250x150", saved.Width & "x" & saved.Height)
+        End Using
+        Directory.Delete(Path.GetDirectoryName(pics(0)), True)
+    End Sub
+
+    <Fact>
+    Public Sub HtmlFormattingIsSavedWithTheMessageAndShownInTheMainWindow()
+        Dim seen As New List(Of String)
+        Using New ProgramFolder()
+            Dim main As frmMain = MainWithAProject()
+            Using dialogs As New ModalDialogs()
+                AddMessage(main, dialogs, {}, Sub(m)
+                    Dim h As HtmlEditor = m.HtmlEditor1
+                    h.HTMLSource = "Hello"
+                    h.tbSelectAll.PerformClick()
+                    h.tbBoldFormat.PerformClick()
+                    For Each b In {h.tbIndent, h.tbOutdent, h.tbIndent}
+                        b.PerformClick()
+                        seen.Add(h.HTMLSource)
+                    Next
+                    m.optHtmlFormat.Checked = True
+                    m.tbSaveMessage.PerformClick()
+                End Sub)
+                Assert.Equal({"<body><blockquote><b>Hello</b></blockquote></body>", "<body><b>Hello</b></body>", "<body><blockquote><b>Hello</b></blockquote></body>"},
+                    seen.Select(Function(html) html.Substring(html.IndexOf("<body>"), html.IndexOf("</body>") - html.IndexOf("<body>") + 7)))
+                Assert.Contains("<body><blockquote><b>Hello</b></blockquote></body>", ProjectSerializer.Deserialize(Beside("M.ini")).HtmlMessage)
+                SelectRow(main.MessageDisplay1.lvMessages, 0)
+                Assert.Equal("<blockquote><b>Hello</b></blockquote>", main.WebBrowserHtmlMess.InnerHtml)
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MovingStopsAtTheEdgesAndIllegalCharactersAreAllTakenOut()
+        Dim list As New ListView With {.Parent = New Form}
+        list.Parent.Show()
+        list.Items.AddRange({New ListViewItem("a"), New ListViewItem("b"), New ListViewItem("c")})
+        For Each move In {Tuple.Create(0, MoveDirection.Up), Tuple.Create(2, MoveDirection.Down), Tuple.Create(1, MoveDirection.Down)}
+            SelectRow(list, move.Item1)
+            MoveUpOrDown(move.Item2, list)
+        Next
+        Assert.Equal({"a", "c", "b"}, list.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+
+        Dim removeIllegal As MethodInfo = GetType(Attachments).GetMethod("RemoveIllegalCharacters", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Assert.Equal("cpicsabcdef.png", removeIllegal.Invoke(New Attachments, {"c:\pics/a*b?c<d>e|f.png"}))
+    End Sub
+
+End Class
