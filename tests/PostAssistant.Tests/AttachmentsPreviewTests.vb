@@ -9,11 +9,11 @@ Imports PostAssistant.Tests.ProgramFolder
 ' message added from the main window.
 Public Class AttachmentsPreviewTests
 
-    ''' <summary>Three pictures in a new folder, the one Add File opens in: a.png 300x200, b.jpg 200x200, c.bmp 150x250.</summary>
+    ''' <summary>Three pictures in a new folder, the one Add File opens in: a.jpg 200x200, b.bmp 150x250, c.png 300x200.</summary>
     Private Shared Function Pictures() As String()
         Dim folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
         Dim made As New List(Of String)
-        For Each p In {Tuple.Create("a.png", 300, 200, ImageFormat.Png), Tuple.Create("b.jpg", 200, 200, ImageFormat.Jpeg), Tuple.Create("c.bmp", 150, 250, ImageFormat.Bmp)}
+        For Each p In {Tuple.Create("a.jpg", 200, 200, ImageFormat.Jpeg), Tuple.Create("b.bmp", 150, 250, ImageFormat.Bmp), Tuple.Create("c.png", 300, 200, ImageFormat.Png)}
             Using b As New Bitmap(p.Item2, p.Item3)
                 b.Save(Path.Combine(folder, p.Item1), p.Item4)
             End Using
@@ -24,6 +24,11 @@ Public Class AttachmentsPreviewTests
         Return made.ToArray()
     End Function
 
+    ''' <summary>The folder stays: Mono's file dialogs fail in a folder that went since they last opened there.</summary>
+    Private Shared Sub RemoveFiles(files() As String)
+        For Each f As String In files : File.Delete(f) : Next
+    End Sub
+
     Private Shared Function MainWithAProject() As frmMain
         Dim main As frmMain = Restart(Nothing)
         AddProject(main, Sub(p) p.txtProjectName.Text = "P")
@@ -33,14 +38,14 @@ Public Class AttachmentsPreviewTests
 
     ''' <summary>Messages > Add: a message named M whose form the steps fill after adding the files on the Attachments tab with Attach > Add File.</summary>
     Private Shared Sub AddMessage(main As frmMain, dialogs As ModalDialogs, files() As String, steps As Action(Of frmMessage))
-        AnswerFileDialog(dialogs, files)
+        dialogs.OnForm(LogsToolsTests.ChooseFiles(files))
         dialogs.OnForm(Of frmMessage)(Sub(m) m.BeginInvoke(New MethodInvoker(Sub()
             m.txtMessageName.Text = "M"
             m.cboSubjectList.Text = "Subject"
             m.tabMessageSettings.SelectedTabPageIndex = 2
             For Each f As String In files
                 m.Attachments1.tbAttachAddFile.PerformClick()
-                Pump(0.2)
+                Pump(0.2) ' lets the dialogs' answerer see the file dialog closed before it opens again
             Next
             steps(m)
         End Sub)))
@@ -68,11 +73,11 @@ Public Class AttachmentsPreviewTests
                     seen.Add(String.Join(",", a.AttachmentList.Select(Function(f) Path.GetFileName(f))) & "|" & a.sbAttachmentCount.Caption)
                     m.tbSaveMessage.PerformClick()
                 End Sub)
-                Assert.Equal({"a.png,b.jpg,c.bmp|Attachments: 3", "c.bmp,a.png,b.jpg", "c.bmp,a.png|Attachments: 2"}, seen)
+                Assert.Equal({"a.jpg,b.bmp,c.png|Attachments: 3", "c.png,a.jpg,b.bmp", "c.png,a.jpg|Attachments: 2"}, seen)
                 Assert.Equal({pics(2), pics(0)}, ProjectSerializer.Deserialize(Beside("M.ini")).Attachments)
             End Using
         End Using
-        Directory.Delete(Path.GetDirectoryName(pics(0)), True)
+        RemoveFiles(pics)
     End Sub
 
     <Fact>
@@ -97,14 +102,14 @@ Public Class AttachmentsPreviewTests
                     Raise(m.Attachments1.lvAttachments, "OnDoubleClick", EventArgs.Empty)
                     m.tbCancel.PerformClick()
                 End Sub)
-                Assert.Equal({"a.png", "a.png", "b.jpg", "c.bmp", "c.bmp", "b.jpg", "c.bmp"}, shown)
+                Assert.Equal({"a.jpg", "a.jpg", "b.bmp", "c.png", "c.png", "b.bmp", "c.png"}, shown)
                 Assert.Empty(dialogs.Texts)
             End Using
         End Using
         Using saved As Image = Image.FromFile(pics(2))
-            Assert.Equal("250x150", saved.Width & "x" & saved.Height)
+            Assert.Equal("200x300", saved.Width & "x" & saved.Height)
         End Using
-        Directory.Delete(Path.GetDirectoryName(pics(0)), True)
+        RemoveFiles(pics)
     End Sub
 
     <Fact>

@@ -69,14 +69,11 @@ Friend Class ProgramFolder
         Return list.Items.Cast(Of ListViewItem).Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text))).ToArray()
     End Function
 
-    ''' <summary>Mono's file dialogs are forms: types the path (the next one, for each dialog in turn) in the file name box and presses Open / Save.</summary>
-    Friend Shared Sub AnswerFileDialog(dialogs As ModalDialogs, ParamArray pathsToType() As String)
-        Dim paths As New Queue(Of String)(pathsToType)
+    ''' <summary>Mono's file dialogs are forms: types the path in the file name box and presses Open / Save.</summary>
+    Friend Shared Sub AnswerFileDialog(dialogs As ModalDialogs, pathToType As String)
         dialogs.OnForm(Function(f As Form)
             If f.GetType().Name <> "DialogForm" Then Return False
-            f.Controls.OfType(Of ComboBox).Single(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = If(paths.Count > 1, paths.Dequeue(), paths.Peek())
-            ' Mono's dialog hangs when closed while it still draws the folder's pictures.
-            Pump(0.5)
+            f.Controls.OfType(Of ComboBox).Single(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = pathToType
             f.Controls.OfType(Of Button).Single(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
             Return True
         End Function)
