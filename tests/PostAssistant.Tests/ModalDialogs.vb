@@ -22,6 +22,10 @@ Public Class ModalDialogs
         For Each b As String In buttonsToPress
             Buttons.Enqueue(b)
         Next
+        ' Mono's file dialogs open in the folder they last used, kept in ~/.mono/mwf_config; where that
+        ' folder is gone they open their Desktop view, where the answered dialogs never close: start them in the temp folder.
+        GetType(Form).Assembly.GetType("System.Windows.Forms.MWFConfig").GetMethod("SetValue", BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Static) _
+            .Invoke(Nothing, New Object() {"FileDialog", "LastFolder", IO.Path.GetTempPath()})
         Ticker.Start()
     End Sub
 
