@@ -49,11 +49,11 @@ Public Class HtmlEditor
     ''' </summary>
     Private Sub tbOutdent_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tbOutdent.ItemClick
         On Error Resume Next
-        HtmlEditorControl1.FormatTabLeft()
+        HtmlEditorControl1.FormatTabRight()
     End Sub
     Private Sub tbIndent_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tbIndent.ItemClick
         On Error Resume Next
-        HtmlEditorControl1.FormatTabRight()
+        HtmlEditorControl1.FormatTabLeft()
     End Sub
 
 #Region "Justification"

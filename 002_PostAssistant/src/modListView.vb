@@ -16,7 +16,7 @@ Module modListView
         Dim oItem As Object
 
         oIndex = ListView1.SelectedIndices(0)
-        If (val = MoveDirection.Up And oIndex = 0) Or (val = MoveDirection.Down And oIndex = ListView1.Items.Count - 1) Then Exit Sub
+        If oIndex Is Nothing Or (val = MoveDirection.Up And oIndex = 0) Or (val = MoveDirection.Down And oIndex = ListView1.Items.Count - 1) Then Exit Sub
 
 
         oItem = ListView1.Items.Item(oIndex)

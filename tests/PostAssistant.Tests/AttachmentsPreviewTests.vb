@@ -123,7 +123,7 @@ Public Class AttachmentsPreviewTests
                     h.HTMLSource = "Hello"
                     h.tbSelectAll.PerformClick()
                     h.tbBoldFormat.PerformClick()
-                    For Each b In {h.tbIndent, h.tbOutdent, h.tbIndent}
+                    For Each b In {h.tbOutdent, h.tbIndent, h.tbOutdent}
                         b.PerformClick()
                         seen.Add(h.HTMLSource)
                     Next
@@ -144,7 +144,7 @@ Public Class AttachmentsPreviewTests
         Dim list As New ListView With {.Parent = New Form}
         list.Parent.Show()
         list.Items.AddRange({New ListViewItem("a"), New ListViewItem("b"), New ListViewItem("c")})
-        For Each move In {Tuple.Create(0, MoveDirection.Up), Tuple.Create(2, MoveDirection.Down), Tuple.Create(1, MoveDirection.Down)}
+        For Each move In {Tuple.Create(0, MoveDirection.Up), Tuple.Create(2, MoveDirection.Down), Tuple.Create(1, MoveDirection.Down), Tuple.Create(-1, MoveDirection.Down), Tuple.Create(-1, MoveDirection.Up)}
             SelectRow(list, move.Item1)
             MoveUpOrDown(move.Item2, list)
         Next
