@@ -2,13 +2,14 @@
 ''' Keeps the attachment set in lvAttachments, where each row's text is the file name up to its
 ''' first dot, SubItems(1) is the full path and SubItems(2) is the size in kb. lvThumbnailView is a
 ''' second list rebuilt from those rows in the same order, with its pictures in im1. Removal,
-''' preview and deletion pass one index to both lists and to imSmallImageList, so all three have to
-''' stay in step with lvAttachments.
+''' preview and deletion pass one index to both lists, so the thumbnail list has to stay in step
+''' with lvAttachments; each row's icon in imSmallImageList goes with it by key.
 ''' </summary>
 Public Class Attachments
     ''' <summary>
     ''' True whenever the thumbnail list may be out of date. It starts True so the first switch to
-    ''' thumbnail view builds the list, it is set again after adds and moves, and it is cleared only
+    ''' thumbnail view builds the list, it is set again after adds, moves and a new AttachmentList,
+    ''' and it is cleared only
     ''' when PopulateThumbNailListView finishes a full pass.
     ''' </summary>
     Private RefreshThumbnail As Boolean = True
@@ -69,7 +70,8 @@ Public Class Attachments
     End Property
     ''' <summary>
     ''' The getter returns the paths in row order. The setter appends each path to whatever is
-    ''' already listed rather than replacing it, and does not build thumbnails.
+    ''' already listed rather than replacing it, and does not build thumbnails: the next switch to
+    ''' thumbnail view rebuilds them.
     ''' </summary>
     Public Property AttachmentList() As List(Of String)
         Get
@@ -96,6 +98,7 @@ Public Class Attachments
             Next
 
             lvAttachments.EndUpdate()
+            RefreshThumbnail = True
             ' Refreshes the count and size captions and the allowed range of nudAttachNumber for
             ' the new rows.
             ShowAttachStats()
@@ -112,8 +115,8 @@ Public Class Attachments
         AddFile()
     End Sub
     ''' <summary>
-    ''' Adds one row for FilePath. Its icon is appended to imSmallImageList and the row uses the
-    ''' last image index, so the icon and row positions match while rows are only appended. Under On
+    ''' Adds one row for FilePath. Its icon is appended to imSmallImageList under the path as its
+    ''' key and the row names that key, so each row keeps its icon when rows move or go. Under On
     ''' Error Resume Next a failing step is skipped and the rest still runs.
     ''' </summary>
     Private Sub AddFileToAttachListView(ByVal FilePath As String)
@@ -134,7 +137,7 @@ Public Class Attachments
         ' Gets the icon the Windows shell associates with the file; it becomes the row's small and
         ' large icon.
         myIcon = System.Drawing.Icon.ExtractAssociatedIcon(FilePath)
-        imSmallImageList.Images.Add(myIcon.ToBitmap)
+        imSmallImageList.Images.Add(FilePath, myIcon.ToBitmap)
 
         Dim lvItems(1) As ListViewItem.ListViewSubItem
         lvItems(0) = New ListViewItem.ListViewSubItem
@@ -144,7 +147,7 @@ Public Class Attachments
         lvItems(1).Text = Tmp.ToString & " kb"
         ' Items.Add creates the row with its label and icon. The two subitems go in after it, so
         ' the path lands at SubItems(1) and the size at SubItems(2).
-        lvAttachments.Items.Add(rname, imSmallImageList.Images.Count - 1).SubItems.AddRange(lvItems)
+        lvAttachments.Items.Add(rname, FilePath).SubItems.AddRange(lvItems)
     End Sub
     ''' <summary>
     ''' Lets the user pick one file, then adds it as the last row of both lists. The dialog opens in
@@ -212,6 +215,7 @@ Public Class Attachments
         If res <> MsgBoxResult.Yes Then Exit Sub
         lvAttachments.Items.Clear()
         lvThumbnailView.Items.Clear()
+        imSmallImageList.Images.Clear()
         ShowAttachStats()
     End Sub
 
@@ -219,8 +223,8 @@ Public Class Attachments
         RemoveSelectedAttachments()
     End Sub
     ''' <summary>
-    ''' Removes the selected rows of whichever list is visible and the same indices from the other
-    ''' list and from imSmallImageList. It asks for confirmation first and warns when nothing is
+    ''' Removes the selected rows of whichever list is visible, the same indices from the other
+    ''' list and the rows' icons from imSmallImageList. It asks for confirmation first and warns when nothing is
     ''' selected.
     ''' </summary>
     Private Sub RemoveSelectedAttachments()
@@ -240,8 +244,8 @@ Public Class Attachments
             ' its RemoveAt fails and On Error Resume Next carries on.
             For i2 As Short = lvAttachments.SelectedItems.Count - 1 To 0 Step -1
                 Dim CurrentFileIndex As Short = lvAttachments.SelectedIndices.Item(i2)
+                imSmallImageList.Images.RemoveByKey(lvAttachments.Items(CurrentFileIndex).ImageKey)
                 lvAttachments.Items.RemoveAt(CurrentFileIndex)
-                imSmallImageList.Images.RemoveAt(CurrentFileIndex)
                 lvThumbnailView.Items.RemoveAt(CurrentFileIndex)
             Next
 
@@ -257,9 +261,9 @@ Public Class Attachments
 
             For i2 As Short = lvThumbnailView.SelectedItems.Count - 1 To 0 Step -1
                 Dim CurrentFileIndex As Short = lvThumbnailView.SelectedIndices.Item(i2)
+                imSmallImageList.Images.RemoveByKey(lvAttachments.Items(CurrentFileIndex).ImageKey)
                 lvAttachments.Items.RemoveAt(CurrentFileIndex)
                 lvThumbnailView.Items.RemoveAt(CurrentFileIndex)
-                imSmallImageList.Images.RemoveAt(CurrentFileIndex)
             Next
 
             ShowAttachStats()
@@ -368,6 +372,8 @@ Public Class Attachments
         mnuViewDetail.Checked = False
         mnuViewLargeIcon.Checked = True
         mnuViewThumbnail.Checked = False
+        lvAttachments.Visible = True
+        lvThumbnailView.Visible = False
     End Sub
 
     Private Sub mnuTileView_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuTileView.ItemClick
@@ -679,8 +685,8 @@ Public Class Attachments
     End Sub
     ''' <summary>
     ''' Builds the thumbnail entry for a picture row by loading the whole image and adding it to
-    ''' im1, which scales it to 120x120. If the file cannot be loaded, the exception is swallowed
-    ''' and no entry is added for that row.
+    ''' im1, which scales it to 120x120. If the file cannot be loaded, the row gets its associated
+    ''' icon instead, so both lists keep the same rows.
     ''' </summary>
     Private Sub GetThumb(ByVal i As Short)
         Try
@@ -701,7 +707,7 @@ Public Class Attachments
             End If
 
         Catch ex As Exception
-
+            GetAssociatedIcon(i)
         End Try
     End Sub
     ''' <summary>
@@ -808,8 +814,8 @@ ErrorHandler:
             If res <> MsgBoxResult.Yes Then Exit Sub
             For i2 As Short = lvAttachments.SelectedItems.Count - 1 To 0 Step -1
                 Dim CurrentFileIndex As Short = lvAttachments.SelectedIndices.Item(i2)
+                imSmallImageList.Images.RemoveByKey(lvAttachments.Items(CurrentFileIndex).ImageKey)
                 lvAttachments.Items.RemoveAt(CurrentFileIndex)
-                imSmallImageList.Images.RemoveAt(CurrentFileIndex)
                 lvThumbnailView.Items.RemoveAt(CurrentFileIndex)
             Next
             ShowAttachStats()
@@ -830,16 +836,16 @@ ErrorHandler:
 
     Private Sub lvThumbnailView_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles lvThumbnailView.KeyDown
         On Error Resume Next
-        ' The Delete key removes the selected thumbnails and the rows at the same indices in
-        ' lvAttachments and imSmallImageList, last selected first.
+        ' The Delete key removes the selected thumbnails, the rows at the same indices in
+        ' lvAttachments and their icons in imSmallImageList, last selected first.
         If e.KeyValue = Keys.Delete Then
             Dim res As MsgBoxResult = MsgBox("Are you sure you want to remove all of the selected attachments?", MsgBoxStyle.YesNo)
             If res <> MsgBoxResult.Yes Then Exit Sub
             For i2 As Short = lvThumbnailView.SelectedItems.Count - 1 To 0 Step -1
                 Dim CurrentFileIndex As Short = lvThumbnailView.SelectedIndices.Item(i2)
+                imSmallImageList.Images.RemoveByKey(lvAttachments.Items(CurrentFileIndex).ImageKey)
                 lvAttachments.Items.RemoveAt(CurrentFileIndex)
                 lvThumbnailView.Items.RemoveAt(CurrentFileIndex)
-                imSmallImageList.Images.RemoveAt(CurrentFileIndex)
             Next
             ShowAttachStats()
         End If

@@ -11,7 +11,7 @@ Imports System.Runtime.InteropServices
 ''' </summary>
 Module Module1
     Declare Function GetKeyState Lib "user32" ( _
-    ByVal nVirtKey As Long) As Integer
+    ByVal nVirtKey As Integer) As Integer
 
 #Region "Animation"
     ''' <summary>
@@ -325,6 +325,7 @@ End Function
             N.DashStyle = Drawing2D.DashStyle.DashDot
             g.DrawRectangle(N, r)
             g.Dispose()
+            N.Dispose()
         Else
             If Down Then
                 ' e.X is relative to the picture, which moves with the drag. Adding the change
@@ -382,9 +383,9 @@ End Function
     ''' <summary>
     ''' The scale is taken from the longer side of the selection. It is then lowered in 0.5 steps
     ''' until both new sides are under 15000. Example: an 800x600 picture and a 200x100 selection
-    ''' give 4, so the size becomes 3200x2400 and Zfactor ends at 3.5 for the offset. An empty
-    ''' selection divides by zero into infinity and exits at the 40 limit. Errors are swallowed, and
-    ''' the cursor is still refreshed.
+    ''' give 4, so the size becomes 3200x2400 and the offset is the selection's corner times 4. An
+    ''' empty selection divides by zero into infinity and stops at the 40 limit. Errors are
+    ''' swallowed, and the cursor is still refreshed.
     ''' </summary>
     Public Sub Zoom(ByVal Sender As PictureBox, ByVal R As Rectangle)
         Zooming = False
@@ -396,7 +397,7 @@ End Function
                 Zfactor = Sender.Height / R.Height
             End If
 
-            If Zfactor > 40 Then Exit Sub
+            If Zfactor > 40 Then Exit Try
             Do
                 l = Sender.Width * Zfactor
                 t = Sender.Height * Zfactor
@@ -404,7 +405,7 @@ End Function
             Loop Until l < 15000 And t < 15000
             Sender.Width = l
             Sender.Height = t
-            movePicto(Sender, -(R.Left * Zfactor), -(R.Top * Zfactor))
+            movePicto(Sender, -(R.Left * (Zfactor + 0.5)), -(R.Top * (Zfactor + 0.5)))
         Catch : End Try
         SetCur(Sender, ownerPnl)
     End Sub

@@ -19,7 +19,7 @@ Public Class frmExtendedPreview
     ''' PrintPicture points this at the displayed Image object, so the page handler prints whatever
     ''' rotation or flip is current, while zoom, which only resizes P1, has no effect on print.
     ''' </summary>
-    Private m_PrintBitmap As Bitmap ' used for printing
+    Private m_PrintBitmap As Image ' used for printing
     ''' <summary>
     ''' WithEvents lets the Handles clause on m_PrintDocument_PrintPage follow each new
     ''' PrintDocument that PrintPicture assigns, so the handler is bound without an explicit
@@ -44,12 +44,12 @@ Public Class frmExtendedPreview
     Dim picPath As String
     ''' <summary>
     ''' Sizing mode remembered for LoadPic: "p", "w" or "h". LoadPic reads it only while Auto_Size
-    ''' is False. tbEqualPixels sets "p" but leaves Auto_Size as it was.
+    ''' is False.
     ''' </summary>
     Dim MyFit As String
     ''' <summary>
     ''' While True, LoadPic, every rotate or flip and every form resize refit the image through
-    ''' Pic2Pic. Only tbFitWidth and tbFitHeight set it False, and tbAutoSize sets it back.
+    ''' Pic2Pic. tbFitWidth, tbFitHeight and tbEqualPixels set it False, and tbAutoSize sets it back.
     ''' </summary>
     Dim Auto_Size As Boolean = True
     ''' <summary>
@@ -199,15 +199,19 @@ Public Class frmExtendedPreview
     End Sub
     ''' <summary>
     ''' Shared loader for LoadInitialPicture, GoNext and GoBack. Image.FromFile keeps the file open
-    ''' while the image lives, which is why tbSave writes to a side file first. Sizing follows
-    ''' Auto_Size first, then MyFit, then the picture is centred and the four status captions are
-    ''' filled from the loaded image.
+    ''' while the image lives, which is why tbSave writes to a side file first; the image it
+    ''' replaces is disposed. A file that cannot be decoded leaves the shown picture, its path and
+    ''' captions as they were. Sizing follows Auto_Size first, then MyFit, then the picture is
+    ''' centred and the four status captions are filled from the loaded image.
     ''' </summary>
     Public Sub LoadPic(ByVal File_name As String)
         On Error Resume Next
         Dim NFileName As String = GetSlash(File_name)
         Dim tTime As Double = Microsoft.VisualBasic.Timer
+        LastP = P1.Image
         P1.Image = Image.FromFile(File_name)
+        If Err.Number <> 0 Then Exit Sub
+        If Not LastP Is Nothing Then LastP.Dispose()
         picPath = File_name
         If Auto_Size Then
             Pic2Pic(P1, Panel1, Enlarge, Shrink, 0)
@@ -301,7 +305,7 @@ Public Class frmExtendedPreview
                     tbBack.Enabled = True
                     Exit Sub
                 Else
-                    If ListViewIndex >= 0 Then
+                    If ListViewIndex > 0 Then
                         ListViewIndex -= 1
                     Else
                         Beep()
@@ -386,16 +390,18 @@ Public Class frmExtendedPreview
 
     ''' <summary>
     ''' Because the displayed file is held open, the image is first saved beside it with "2"
-    ''' appended (C:\a.jpg to C:\a.jpg2), then copied over the original and the side file deleted.
-    ''' Any failure in these steps shows Err.Description in a message box.
+    ''' appended (C:\a.jpg to C:\a.jpg2), then released, the side file copied over the original and
+    ''' deleted, and the saved file shown again. Any failure in these steps shows Err.Description in
+    ''' a message box.
     ''' </summary>
     Private Sub tbSave_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tbSave.ItemClick
         Try
             P1.Image.Save(picPath & "2", GetImageFormat(picPath))
-            P1.Dispose()
-            P1 = Nothing
+            P1.Image.Dispose()
+            P1.Image = Nothing
             FileCopy(picPath & "2", picPath)
             IO.File.Delete(picPath & "2")
+            LoadPic(picPath)
         Catch
             MsgBox("Cannot replace image because " & Err.Description, MsgBoxStyle.Critical, "Error saving file")
         End Try
@@ -473,8 +479,8 @@ Public Class frmExtendedPreview
     End Sub
     ''' <summary>
     ''' AutoSize snaps the box to the image size. DoEvents lets pending messages run before
-    ''' CenterImage draws the picture unscaled in that box. Auto_Size is not cleared, so in auto
-    ''' mode the next load or resize refits the picture.
+    ''' CenterImage draws the picture unscaled in that box. Auto_Size is cleared, so the next load
+    ''' shows its picture 1:1 too and a resize leaves it as it is.
     ''' </summary>
     Private Sub tbEqualPixels_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tbEqualPixels.ItemClick
         On Error Resume Next
@@ -482,6 +488,7 @@ Public Class frmExtendedPreview
         Application.DoEvents()
         P1.SizeMode = PictureBoxSizeMode.CenterImage
         MyFit = "p"
+        Auto_Size = False
         tbAutoSize.Checked = False
         tbEqualPixels.Checked = True
         tbFitWidth.Checked = False
@@ -526,7 +533,7 @@ Public Class frmExtendedPreview
     ''' </summary>
     Private Sub PrintPicture()
         On Error Resume Next
-        m_PrintBitmap = CType(P1.Image, Bitmap)
+        m_PrintBitmap = P1.Image
         m_PrintDocument = New System.Drawing.Printing.PrintDocument()
         m_PrintDocument.Print()
     End Sub

@@ -9,8 +9,8 @@ Public Class frmFileProperties
     Inherits System.Windows.Forms.Form
     Public File_Name As String
     ''' <summary>
-    ''' Set by any edit of the name box, including the one Load makes when it fills in the name, and
-    ''' read by ApplyAll to decide whether to save the image.
+    ''' Set by any edit of the name box after Load has filled it in, and read by ApplyAll to decide
+    ''' whether to save the image.
     ''' </summary>
     Public Changed As Boolean
     Public Picture As PictureBox = New PictureBox
@@ -59,14 +59,14 @@ Public Class frmFileProperties
     End Sub
     Private Sub CmbExt_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbExt.SelectedIndexChanged
         ' Replaces the last dot-separated piece with the chosen extension, which has its own dot:
-        ' "photo.jpg" becomes "photo" + ".gif". The other pieces are joined with no dot between
-        ' them.
-        Dim s() As String = Split(TxtFName.Text, ".")
+        ' "photo.jpg" becomes "photo" + ".gif", and "my.photo.jpg" "my.photo.gif". A name with no
+        ' dot gets the extension added.
+        Dim s() As String = Split(TxtFName.Text & IIf(InStr(TxtFName.Text, ".") = 0, ".", ""), ".")
         s(s.Length - 1) = CmbExt.Text
         Dim i As Integer
         Dim result As String
         For i = 0 To s.Length - 1
-            result += s(i)
+            result += s(i) & IIf(i < s.Length - 2, ".", "")
         Next
         TxtFName.Text = result
     End Sub
@@ -96,6 +96,7 @@ Public Class frmFileProperties
         DateModifi.Value = info.LastWriteTime
         lblSize.Text &= Byte2str(FileLen(File_Name))
         txtFolder.Text = info.DirectoryName
+        Changed = False
         info = Nothing
     End Sub
 

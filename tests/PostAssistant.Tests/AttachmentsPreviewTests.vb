@@ -55,6 +55,8 @@ Public Class AttachmentsPreviewTests
     <Fact>
     Public Sub AttachmentsAddMoveAndRemoveAndTheListIsSavedWithTheMessage()
         Dim pics() As String = Pictures()
+        Dim unreadable As String = Path.Combine(Path.GetDirectoryName(pics(0)), "d.png")
+        File.WriteAllText(unreadable, "not a picture")
         Dim seen As New List(Of String)
         Using New ProgramFolder()
             Dim main As frmMain = MainWithAProject()
@@ -71,45 +73,76 @@ Public Class AttachmentsPreviewTests
                     SelectRow(a.lvAttachments, 2)
                     Raise(a.lvAttachments, "OnKeyDown", New KeyEventArgs(Keys.Delete))
                     seen.Add(String.Join(",", a.AttachmentList.Select(Function(f) Path.GetFileName(f))) & "|" & a.sbAttachmentCount.Caption)
+                    ' A .png that cannot be read, added and moved up, keeps its place in the thumbnail view:
+                    ' removing the a.jpg thumbnail there removes a.jpg.
+                    dialogs.OnForm(LogsToolsTests.ChooseFiles(unreadable))
+                    a.tbAttachAddFile.PerformClick()
+                    SelectRow(a.lvAttachments, 2)
+                    a.tbMoveUp.PerformClick()
+                    a.mnuViewThumbnail.PerformClick()
+                    SelectRow(a.lvThumbnailView, a.lvThumbnailView.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(1).Text = pics(0)).Index)
+                    a.tbRemoveSelectedAttach.PerformClick()
+                    seen.Add(String.Join(",", a.AttachmentList.Select(Function(f) Path.GetFileName(f))) & "|" & a.sbAttachmentCount.Caption)
                     m.tbSaveMessage.PerformClick()
                 End Sub)
-                Assert.Equal({"a.jpg,b.bmp,c.png|Attachments: 3", "c.png,a.jpg,b.bmp", "c.png,a.jpg|Attachments: 2"}, seen)
-                Assert.Equal({pics(2), pics(0)}, ProjectSerializer.Deserialize(Beside("M.ini")).Attachments)
+                Assert.Equal({"a.jpg,b.bmp,c.png|Attachments: 3", "c.png,a.jpg,b.bmp", "c.png,a.jpg|Attachments: 2", "c.png,d.png|Attachments: 2"}, seen)
+                Assert.Equal({pics(2), unreadable}, ProjectSerializer.Deserialize(Beside("M.ini")).Attachments)
             End Using
         End Using
-        RemoveFiles(pics)
+        RemoveFiles(pics.Concat({unreadable}).ToArray())
     End Sub
 
     <Fact>
     Public Sub APictureDoubleClickedGoesBackAndNextThenRotatedAndSavedOverItsFile()
         Dim pics() As String = Pictures()
+        ' Around the pictures: a text file first and a .png that cannot be read last.
+        Dim text As String = Path.Combine(Path.GetDirectoryName(pics(0)), "t.txt")
+        Dim unreadable As String = Path.Combine(Path.GetDirectoryName(pics(0)), "d.png")
+        File.WriteAllText(text, "text")
+        File.WriteAllText(unreadable, "not a picture")
         Dim shown As New List(Of String)
+        Dim properties As New List(Of String)
+        Dim before As Integer
         Using New ProgramFolder()
             Dim main As frmMain = MainWithAProject()
             Using dialogs As New ModalDialogs()
                 dialogs.OnForm(Of frmExtendedPreview)(Sub(f) f.BeginInvoke(New MethodInvoker(Sub()
-                    shown.Add(Path.GetFileName(f.sbPicName.Caption))
-                    For Each b In {f.tbBack, f.tbNext, f.tbNext, f.tbNext, f.tbBack, f.tbNext}
+                    shown.Add(Path.GetFileName(f.sbPicName.Caption) & " " & f.ListViewIndex)
+                    f.tbProperties.PerformClick()
+                    For Each b In {f.tbBack, f.tbNext, f.tbNext, f.tbNext, f.tbNext, f.tbBack, f.tbNext}
                         b.PerformClick()
-                        shown.Add(Path.GetFileName(f.sbPicName.Caption))
+                        shown.Add(Path.GetFileName(f.sbPicName.Caption) & " " & f.ListViewIndex)
                     Next
                     f.mnu90CW.PerformClick()
                     f.tbSave.PerformClick()
+                    ' The saved picture is shown again.
+                    shown.Add(If(f.P1 Is Nothing OrElse f.P1.Image Is Nothing, "no picture", f.P1.Image.Width & "x" & f.P1.Image.Height))
                     f.Close()
                 End Sub)))
-                AddMessage(main, dialogs, pics, Sub(m)
-                    SelectRow(m.Attachments1.lvAttachments, 0)
+                ' Properties: nothing changed on opening; choosing .gif for a name with two dots keeps both.
+                dialogs.OnForm(Of frmFileProperties)(Sub(p) p.BeginInvoke(New MethodInvoker(Sub()
+                    properties.Add(p.Changed.ToString())
+                    p.TxtFName.Text = "a.v2.jpg"
+                    p.CmbExt.SelectedItem = ".gif"
+                    properties.Add(p.TxtFName.Text)
+                    p.Button2.PerformClick()
+                End Sub)))
+                AddMessage(main, dialogs, {text}.Concat(pics).Concat({unreadable}).ToArray(), Sub(m)
+                    before = dialogs.Texts.Count
+                    SelectRow(m.Attachments1.lvAttachments, 1)
                     Raise(m.Attachments1.lvAttachments, "OnDoubleClick", EventArgs.Empty)
                     m.tbCancel.PerformClick()
                 End Sub)
-                Assert.Equal({"a.jpg", "a.jpg", "b.bmp", "c.png", "c.png", "b.bmp", "c.png"}, shown)
-                Assert.Empty(dialogs.Texts)
+                Assert.Equal({"a.jpg 1", "a.jpg 0", "a.jpg 1", "b.bmp 2", "c.png 3", "c.png 4", "c.png 3", "c.png 4", "200x300"}, shown)
+                Assert.Equal({"False", "a.v2.gif"}, properties)
+                Assert.Empty(dialogs.Texts.Skip(before))
             End Using
         End Using
         Using saved As Image = Image.FromFile(pics(2))
             Assert.Equal("200x300", saved.Width & "x" & saved.Height)
         End Using
-        RemoveFiles(pics)
+        Assert.Equal("not a picture", File.ReadAllText(unreadable))
+        RemoveFiles(pics.Concat({text, unreadable}).ToArray())
     End Sub
 
     <Fact>
