@@ -309,6 +309,7 @@ Public Class NewsGroups
             Me.sbStatus.Caption = "Connected to: " & Settings.NewsServerAddress
             Me.tmrConnectStatus.Enabled = False
             Me.tmrTimeOut.Enabled = False
+            Me.miServerConnectTO = 0
             Me.tmrLoadList.Enabled = True
             Me.lvGroups.Nodes.Clear()
             Me.cmdLoadList.Enabled = True

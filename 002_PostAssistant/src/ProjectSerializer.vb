@@ -9,9 +9,10 @@ Module ProjectSerializer
         Dim binFormat As New BinaryFormatter()
         Try
             binFormat.Serialize(strStream, myProps)
-            strStream.Close()
         Catch ex As SerializationException
             MessageBox.Show(ex.StackTrace, ex.Message, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            strStream.Close()
         End Try
     End Sub
     Public Function Deserialize(ByVal strPath As String) As MessageSettings
@@ -20,12 +21,14 @@ Module ProjectSerializer
         Dim myProps As New MessageSettings
         Try
             binFormat = New BinaryFormatter()
+            binFormat.Binder = New SettingsBinder
             myProps = CType(binFormat.Deserialize(strStream), MessageSettings)
-            strStream.Close()
             Return myProps
         Catch ex As SerializationException
             MessageBox.Show(ex.StackTrace, ex.Message, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return myProps
+        Finally
+            strStream.Close()
         End Try
     End Function
 End Module

@@ -479,11 +479,12 @@ Partial Public Class frmMain
 
         Try
             myBinaryFormatter.Serialize(myFileStream, myProps)
-            myFileStream.Close()
 
         Catch ex As System.Runtime.Serialization.SerializationException
 
             System.Windows.Forms.MessageBox.Show(ex.StackTrace, ex.Message, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            myFileStream.Close()
         End Try
 
     End Sub
@@ -503,8 +504,8 @@ Partial Public Class frmMain
         Try
             'Deserialize the file's contents to the myProps instance of the ProjectLists structure. Then close the stream.
             Dim myBinaryFormatter As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+            myBinaryFormatter.Binder = New SettingsBinder
             myProps = CType(myBinaryFormatter.Deserialize(myFileStream), ProjectLists)
-            myFileStream.Close()
             'Return the myProps ProjectLists object to the caller of this method.
             Return myProps
 
@@ -513,6 +514,8 @@ Partial Public Class frmMain
             System.Windows.Forms.MessageBox.Show(ex.StackTrace, ex.Message, MessageBoxButtons.OK, MessageBoxIcon.Error)
             'Return a new ProjectLists object.
             Return myProps
+        Finally
+            myFileStream.Close()
         End Try
     End Function
 
@@ -522,14 +525,13 @@ Partial Public Class frmMain
 #Region "Saving Projects"
 
     ''' <summary>
-    ''' Saves to projects.ini in the startup folder. With no project rows, nothing is written and
-    ''' any existing projects.ini stays as it was.
+    ''' Saves to projects.ini in the startup folder; with no project rows left, the empty list is
+    ''' written, so a deleted last project does not come back.
     ''' </summary>
     Private Sub SaveProjects()
         On Error Resume Next
         Dim strFile As String
 
-        If ProjectsDisplay1.lvProjects.Items.Count = 0 Then Exit Sub
         strFile = Application.StartupPath & "\projects.ini"
 
         SerializeProjectListSettings(strFile, oProjects)
@@ -557,7 +559,7 @@ Partial Public Class frmMain
 
             If oProjects.Projects(ProjectListViewIndex).Messages.Count = 0 Then Exit Sub
 
-            For i = 0 To oProjects.Projects(ProjectListViewIndex).Messages.Count
+            For i = 0 To oProjects.Projects(ProjectListViewIndex).Messages.Count - 1
                 MessageItem = New ListViewItem
 
                 MessageItem.ImageIndex = 0

@@ -612,7 +612,8 @@ Partial Public Class frmMain
 					For i = miAttachmentIndex To miAttachmentIndex + oMessage.NumberOfAttachmentsWithEachPost - 1
 						If IO.File.Exists(oMessage.Attachments(miAttachmentIndex)) Then
 							If oMessage.yEncodeAttachments Then
-								strYencParts &= CStr(oMessage.yEncodedAttachments(miAttachmentIndex)(miYencAttachmentIndex))
+								' A file that failed to encode has no parts: the post goes without them.
+								If oMessage.yEncodedAttachments(miAttachmentIndex).Count > 0 Then strYencParts &= CStr(oMessage.yEncodedAttachments(miAttachmentIndex)(miYencAttachmentIndex))
 								If miYencAttachmentIndex >= oMessage.yEncodedAttachments(miAttachmentIndex).Count - 1 Then
 									miAttachmentIndex += 1
 									miYencAttachmentIndex = 0

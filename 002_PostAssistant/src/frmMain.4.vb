@@ -26,6 +26,9 @@ Partial Public Class frmMain
         ' Collects every encoded part of this one file, so the whole set is added to the message
         ' as a single entry.
         Dim yEnoodedAttachmentParts As New ArrayList
+        ' Added first, so a file that fails to encode still has its (empty) entry and the list stays
+        ' one entry per attachment. Encoding the same file twice adds a second entry for it.
+        oMessageSettings(MessageIndex).yEncodedAttachments.Add(yEnoodedAttachmentParts)
         On Error GoTo ErrorHandel
         ' Timer gives seconds since midnight as a Double, so yEndTime minus yStartTime is the
         ' encode time passed to GetTimeFromSeconds.
@@ -49,9 +52,6 @@ Partial Public Class frmMain
         For Each f As String In yEncodedFileParts
             yEnoodedAttachmentParts.Add(f)
         Next
-        ' The list is appended, never replaced, so encoding the same file twice adds a second
-        ' entry for it.
-        oMessageSettings(MessageIndex).yEncodedAttachments.Add(yEnoodedAttachmentParts)
         Dim yEncodingTime As String = ", Encode Time: " & GetTimeFromSeconds(yEndTime - yStartTime)
         AddToLog("Finished Endoding: " & sShortFileName & ", Encoded Parts: " & yEnoodedAttachmentParts.Count & " " & yEncodingTime)
         sbStatus.Caption = ""
@@ -60,7 +60,7 @@ Partial Public Class frmMain
 
         Exit Sub
 ' Any failure in Encode or the later steps lands here and shows the message. If Encode fails,
-' nothing is added to yEncodedAttachments, because the Add comes after it.
+' the file's entry in yEncodedAttachments stays empty.
 ErrorHandel:
         MsgBox("yEncodeAttachments: " & Err.Description)
     End Sub
@@ -84,7 +84,8 @@ ErrorHandel:
                         Case Else : lPartSize = .yEncodedMaxFileSize
                     End Select
                     For Each strFile As String In .Attachments
-                        If .LimitSizeyEncodedFiles And lPartSize > 0 Then
+                        ' A missing file has no length: it goes to yEncodeAttachments, which fails it.
+                        If .LimitSizeyEncodedFiles And lPartSize > 0 AndAlso IO.File.Exists(strFile) Then
                             yEncodeAttachments(iMessage, strFile, Math.Min(Short.MaxValue, Math.Ceiling(FileLen(strFile) / lPartSize)))
                         Else
                             yEncodeAttachments(iMessage, strFile)
@@ -825,12 +826,15 @@ ErrorHandel:
         swr.WriteLine(sCSVline)
 
 
+        ' A field holding a comma or a quote is put in quotes, its quotes doubled, so it stays one
+        ' column.
+        Dim Field As Func(Of Object, String) = Function(v As Object) If(CStr(v).IndexOfAny(New Char() {","c, """"c}) < 0, CStr(v), """" & Replace(CStr(v), """", """""") & """")
+
         For iCount = 0 To lvPostProgress.Nodes.Count - 1
-            ' Replaces every comma in the time of post with a space, because fields are not quoted
-            ' and a comma there would split the time into two columns.
+            ' Replaces every comma in the time of post with a space.
             sTimeOfPost = Replace(lvPostProgress.Nodes(iCount).Item("TimeOfPost"), ",", " ", 1, lvPostProgress.Nodes(iCount).Item("TimeOfPost").ToString.Length, CompareMethod.Text)
             ' Joins the six node fields with commas, in the same order as the header.
-            sFnalLine = lvPostProgress.Nodes(iCount).Item("PostedOK") & "," & lvPostProgress.Nodes(iCount).Item("NewsGroup") & "," & sTimeOfPost & "," & lvPostProgress.Nodes(iCount).Item("Project") & "," & lvPostProgress.Nodes(iCount).Item("MessageName") & "," & lvPostProgress.Nodes(iCount).Item("Subject")
+            sFnalLine = Field(lvPostProgress.Nodes(iCount).Item("PostedOK")) & "," & Field(lvPostProgress.Nodes(iCount).Item("NewsGroup")) & "," & sTimeOfPost & "," & Field(lvPostProgress.Nodes(iCount).Item("Project")) & "," & Field(lvPostProgress.Nodes(iCount).Item("MessageName")) & "," & Field(lvPostProgress.Nodes(iCount).Item("Subject"))
             swr.WriteLine(sFnalLine)
         Next
 

@@ -92,6 +92,8 @@ Public Class frmNewsServerConfig
         Dim intitem As Integer = NewsServerIndex
         Dim oNewsServers As New ProgramSettings.Settings
         oNewsServers = DeserializeProgramSettings()
+        ' Settings that could not be read hold no server to edit: saving them would lose the rest.
+        If intitem >= oNewsServers.NewsServers.Count Then Exit Sub
 
         oNewsServers.NewsServers(intitem).NewsServerDisplayName = txtNewsServer.Text
         oNewsServers.NewsServers(intitem).NewsServerAddress = txtNewsServerAddress.Text

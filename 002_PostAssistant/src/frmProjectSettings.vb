@@ -193,6 +193,7 @@ Partial Public Class frmProjectSettings
         Dim myProps As New ProjectSettings
         Try
             Dim myBinaryFormatter As New BinaryFormatter
+            myBinaryFormatter.Binder = New SettingsBinder
             myProps = CType(myBinaryFormatter.Deserialize(myFileStream), ProjectSettings)
             Return myProps
         Catch ex As SerializationException

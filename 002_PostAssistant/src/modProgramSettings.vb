@@ -19,9 +19,10 @@ Module modProgramSettings
         fmt = New BinaryFormatter
         Try
             fmt.Serialize(myFile, myProps)
-            myFile.Close()
         Catch ex As SerializationException
             MessageBox.Show(ex.StackTrace, ex.Message, MessageBoxButtons.OK, MessageBoxIcon.Hand)
+        Finally
+            myFile.Close()
         End Try
     End Sub
 
@@ -43,13 +44,15 @@ Module modProgramSettings
         ' assign the reference to the local variable.
         Try
             Dim fmt As New BinaryFormatter
+            fmt.Binder = New SettingsBinder
             p = CType(fmt.Deserialize(myFile), ProgramSettings.Settings)
 
-            myFile.Close()
             Return p
         Catch ex As SerializationException
             MessageBox.Show(ex.StackTrace, ex.Message, MessageBoxButtons.OK, MessageBoxIcon.Hand)
             Return p
+        Finally
+            myFile.Close()
         End Try
 
     End Function

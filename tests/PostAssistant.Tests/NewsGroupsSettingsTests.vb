@@ -223,6 +223,27 @@ Public Class NewsGroupsSettingsTests
             End Using
             Assert.True(c.Visible)
             Assert.False(File.Exists(Beside("settings.ini")))
+
+            ' A settings.ini that cannot be read: its read error is shown and an edit is not saved
+            ' over it; a new server then replaces it.
+            File.WriteAllText(Beside("settings.ini"), "damaged")
+            Dim edit As New frmNewsServerConfig
+            edit.Show()
+            edit.txtNewsServerAddress.Text = "h"
+            edit.txtPort.Text = "119"
+            Using dialogs As New ModalDialogs()
+                edit.cmdSave.PerformClick()
+                Assert.True(edit.Visible)
+                Assert.Equal("damaged", File.ReadAllText(Beside("settings.ini")))
+                c.txtNewsServer.Text = "S"
+                c.txtNewsServerAddress.Text = "h"
+                c.txtPort.Text = "119"
+                c.chkUseAuthentication.Checked = False
+                c.cmdSave.PerformClick()
+                Assert.Equal(2, dialogs.Texts.Count)
+            End Using
+            Assert.False(c.Visible)
+            Assert.Equal("S|h|119", String.Join("|", SavedSettings().NewsServers.Select(Function(n) n.NewsServerDisplayName & "|" & n.NewsServerAddress & "|" & n.Port)))
         End Using
     End Sub
 

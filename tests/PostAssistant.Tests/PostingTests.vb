@@ -122,19 +122,25 @@ Public Class PostingTests
         Dim file As String = IO.Path.GetTempFileName()
         Dim data() As Byte = Enumerable.Range(0, 2500).Select(Function(i) CByte((i * 31 + i \ 256) Mod 256)).ToArray()
         IO.File.WriteAllBytes(file, data)
+        ' Before it, a file open elsewhere and a file gone: each fails to encode and goes as a post without parts.
+        Dim locked As String = IO.Path.GetTempFileName(), gone As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(locked, "locked")
+        IO.File.Delete(gone)
         Dim m As MessageSettings = Message(tag, "Parts")
-        m.Attachments.Add(file)
+        m.Attachments.AddRange({locked, gone, file})
         m.NumberOfAttachmentsWithEachPost = 1
         m.yEncodeAttachments = True
         m.LimitSizeyEncodedFiles = True
         m.yEncodedMaxFileSize = 1
         m.yEncodedFileSizeType = MessageSettings.FILE_SIZE_TYPE.KILOBYTES
-        Using s As New PostingSession(Project("local.test"), {m}, tag)
+        Using s As New PostingSession(Project("local.test"), {m}, tag), lock As New IO.FileStream(locked, IO.FileMode.Open, IO.FileAccess.ReadWrite, IO.FileShare.None)
             s.Main.tbSendAllMessages.PerformClick()
             s.WaitForFinish()
-            Dim parts As List(Of String) = s.Articles("local.test")
+            Assert.Equal(2, s.Dialogs.Texts.Where(Function(t) t.StartsWith("yEncodeAttachments: ")).Count())
+            Assert.Equal(5, s.Articles("local.test").Count)
+            Dim parts As List(Of String) = s.Articles("local.test").Where(Function(a) a.Contains("=ybegin part=")).ToList()
             Assert.Equal(3, parts.Count)
-            Assert.Equal("Posted: 3 Of 3", s.Main.sbPostCount.Caption)
+            Assert.Equal("Posted: 5 Of 5", s.Main.sbPostCount.Caption)
             Dim decoded As New List(Of Byte)
             For Each a As String In parts.OrderBy(Function(x) x.Substring(x.IndexOf("=ybegin part=") + 13, 1))
                 Dim lines() As String = a.Split({vbCrLf}, StringSplitOptions.None)
@@ -148,6 +154,7 @@ Public Class PostingTests
             Assert.Equal(data, decoded.ToArray())
         End Using
         IO.File.Delete(file)
+        IO.File.Delete(locked)
     End Sub
 
     <Fact>

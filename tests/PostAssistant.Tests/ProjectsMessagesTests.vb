@@ -161,6 +161,14 @@ Public Class ProjectsMessagesTests
 
             main = Restart(main)
             Assert.Equal({"Alpha Two|Ann B|ann@example.com|2|0"}, Rows(main.ProjectsDisplay1.lvProjects))
+
+            ' The last project deleted, the next start shows none.
+            SelectRow(main.ProjectsDisplay1.lvProjects, 0)
+            Using dialogs As New ModalDialogs("Yes")
+                Raise(main.ProjectsDisplay1.lvProjects, "OnKeyDown", New KeyEventArgs(Keys.Delete))
+            End Using
+            main = Restart(main)
+            Assert.Empty(main.ProjectsDisplay1.lvProjects.Items)
         End Using
     End Sub
 
