@@ -36,7 +36,8 @@ Module modMain
 							sOSVersion = "Windows 95"
 
 						Case 10
-							If .Version.Revision.ToString() = "2222A" Then
+							' Second Edition is build 2222 of version 4.10.
+							If .Version.Build = 2222 Then
 								sOSVersion = "Windows 98 Second Edition"
 							Else
 								sOSVersion = "Windows 98"
@@ -59,8 +60,6 @@ Module modMain
 							sOSVersion = "Windows NT 4.0"
 
 						Case 5
-							' Only major version 5 has a fallback name; a major version of 6 or
-							' more matches no case.
 							Select Case .Version.Minor
 
 								Case 0
@@ -76,6 +75,14 @@ Module modMain
 									sOSVersion = "Unknown Windows Version"
 
 							End Select
+
+						Case Is >= 6
+							' 6.0 is Windows Vista; later versions get the fallback name.
+							If .Version.Major = 6 And .Version.Minor = 0 Then
+								sOSVersion = "Windows Vista"
+							Else
+								sOSVersion = "Unknown Windows Version"
+							End If
 
 					End Select
 

@@ -299,7 +299,7 @@ Public Class NewsGroups
     End Sub
 
     Private Sub LoadGroups()
-        Settings.LoadSettings(Me.cboNewsServers.SelectedIndex)
+        Settings.LoadSettings(Me.miSelectedGroupIndex)
         Me.CrossThreadPopulateGroupsList()
     End Sub
 
@@ -322,6 +322,7 @@ Public Class NewsGroups
         Me.miServerConnectTO += 1
         If Me.miServerConnectTO > 10 Then
             Me.tmrTimeOut.Enabled = False
+            Me.tmrConnectStatus.Enabled = False
             ResetFormControls()
             Me.miServerConnectTO = 0
         End If

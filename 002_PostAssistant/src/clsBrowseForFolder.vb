@@ -147,15 +147,14 @@ Public Class clsBrowseForFolder
             .Description = mDescription
             .Style = mStyle
             .StartLocation = mStartLocation
-            ' The returned DialogResult is not read, so mFilename is overwritten with
-            ' DirectoryPath however the dialog was closed.
+            ' A cancelled dialog leaves mFilename empty.
+            mFilename = ""
             Try
-                .ShowDialog()
+                If .ShowDialog() <> DialogResult.OK Then Exit Sub
             Catch ex As NotImplementedException
                 ' Mono's FolderBrowser has no dialog: the Windows Forms folder dialog asks instead.
                 Dim dlgMono As New FolderBrowserDialog With {.Description = mDescription}
-                dlgMono.ShowDialog()
-                mFilename = dlgMono.SelectedPath
+                If dlgMono.ShowDialog() = DialogResult.OK Then mFilename = dlgMono.SelectedPath
                 Exit Sub
             End Try
             'Assign the result to mFilename

@@ -122,6 +122,7 @@ Public Class frmSearch
 
         If lvGroups.Items.Count = 0 Then
             MsgBox("There are no search results to append to  the Selected Groups List", MsgBoxStyle.Information)
+            Me.Cursor = System.Windows.Forms.Cursors.Default
             Exit Sub
         End If
 

@@ -29,15 +29,15 @@ Module modMain
 
     Public gSubjectList As String
     ''' <summary>
-    ''' Reads SettingName from HKEY_LOCAL_MACHINE\Software\PostAssistant. GetValue returns
-    ''' DefualtValue when the name is absent under that key. The result passes through a String
+    ''' Reads SettingName from HKEY_LOCAL_MACHINE\Software\PostAssistant. DefualtValue is returned
+    ''' when the name or the key is absent. The result passes through a String
     ''' variable, so numeric values come back as text.
     ''' </summary>
     Public Function GetRegistrySetting(ByVal SoftName As String, ByVal Subkey As String, ByVal SettingName As String, ByVal DefualtValue As Object) As Object
         On Error Resume Next
         'Returns a certain value from the registry
         Dim reg, SubReg As RegistryKey, MainReg As RegistryKey
-        Dim sWork As String
+        Dim sWork As String = DefualtValue
         MainReg = Registry.LocalMachine.OpenSubKey("Software")
         SubReg = MainReg.OpenSubKey("PostAssistant")
 
@@ -101,7 +101,7 @@ Module modMain
 
     ''' <summary>
     ''' Extracts the address part of a mailing-list line. A record that already validates is
-    ''' returned whole. One wrapped in angle brackets is unwrapped without any further check.
+    ''' returned whole. One wrapped in angle brackets is unwrapped and then checked as the rest.
     ''' Otherwise the line is split into candidates according to the pattern it matches, and the
     ''' first candidate that passes IsEMailAddress is returned, or an empty string when none does.
     ''' </summary>
@@ -128,7 +128,7 @@ Module modMain
             Return sRecord
         End If
         If Left$(sRecord, 1) = "<" And Right$(sRecord, 1) = ">" Then
-            Return Mid$(sRecord, 2, Len(sRecord) - 2)
+            sRecord = Mid$(sRecord, 2, Len(sRecord) - 2)
         End If
 
         If sRecord Like "*<*@*>" Then
@@ -175,7 +175,7 @@ Module modMain
             Next
         ElseIf sRecord Like "'* *'" Then
             'E-MAIL@ NAME.COM
-            oParts = Split(Mid$(sRecord, 1, Len(sRecord) - 1), " ", -1, CompareMethod.Text)
+            oParts = Split(Replace$(Replace$(Mid$(sRecord, 1, Len(sRecord) - 1), ">", ""), "<", ""), " ", -1, CompareMethod.Text)
             For vListItem = 0 To UBound(oParts)
                 vAddress = Trim$(oParts(vListItem))
                 sReason = ""
@@ -280,12 +280,16 @@ Module modMain
 
         'most have what (3-4 characters) after the last .
 
-        sSuffix = Right$(sEmail, 4)
+        sSuffix = Right$(sEmail, 5)
 
         'this is becasue of the example UK stuff.  .co.UK would actually check for .UK
         If InStr(sSuffix, ".") Then
 
             If Left$(sSuffix, 1) = "." Then
+                sSuffix = Right$(sSuffix, 4)
+            End If
+
+            If Left$(Right$(sSuffix, 4), 1) = "." Then
                 sSuffix = Right$(sSuffix, 3)
             End If
 
@@ -309,9 +313,9 @@ Module modMain
 
         End If
 
-        ' This also applies when the last four characters contain no period. The suffix then stays
-        ' four characters long and is rejected here.
-        If Len(sSuffix) > 3 Then
+        ' This also applies when the last five characters contain no period. The suffix then stays
+        ' five characters long and is rejected here.
+        If Len(sSuffix) > 4 Then
             IsEMailAddress = False
             sReason = "Suffix too long"
             Exit Function
@@ -421,7 +425,7 @@ ERR_IsEMailAddress:
                 sCharSet = cSequence
             ' Concatenates the year, month, day, hour, minute and second without zero padding. A
             ' four-digit random number from a recursive call is appended, and the result,
-            ' converted through Val, becomes the prefix.
+            ' converted to a Long, becomes the prefix.
             Case PassWordType.DATE_WITH_RANDOM_SUFFIX_NUMBER
                 Dim dString(6) As String
                 dString(0) = myDate.Year.ToString
@@ -432,7 +436,7 @@ ERR_IsEMailAddress:
                 dString(5) = myDate.Second.ToString
 
                 dString(6) = GeneratePassword(PassWordType.NUMBERS_ONLY, 4)
-                X = Val(String.Concat(dString))
+                X = Long.Parse(String.Concat(dString))
                 Date_WithCharCode = X.ToString
         End Select
         'generate a random number

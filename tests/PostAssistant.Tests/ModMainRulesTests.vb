@@ -12,7 +12,7 @@ Public Class ModMainRulesTests
     <InlineData("@someone.example.com", "Invalid format")>
     <InlineData("some one@example.com", "Invalid character")>
     <InlineData("someone@example.c", "Suffix too short")>
-    <InlineData("someone@example.comm", "Suffix too long")>
+    <InlineData("someone@example.comms", "Suffix too long")>
     Public Sub IsEMailAddressGivesEachRejectionReason(address As String, reason As String)
         Dim given As String = ""
         Assert.False(modMain.IsEMailAddress(address, given))
@@ -25,6 +25,7 @@ Public Class ModMainRulesTests
         Assert.True(modMain.IsEMailAddress("  someone@example.com ", reason))
         Assert.Null(reason)
         Assert.True(modMain.IsEMailAddress("someone@example.co.uk"))
+        Assert.True(modMain.IsEMailAddress("someone@example.info"))
     End Sub
 
     <Theory>
