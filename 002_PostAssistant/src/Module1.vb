@@ -30,11 +30,11 @@ Module Module1
         'fade in
         If Show Then
             d = 1
-            Topp = InputBox("Enter value")
+            Topp = 100
             st = 1
         Else
             'fade out
-            d = InputBox("Enter value")
+            d = 100
             Topp = 1
             st = -1
         End If

@@ -28,6 +28,7 @@ Public Class frmAboutUs : Inherits DevExpress.XtraEditors.XtraForm
         On Error Resume Next
         Me.Opacity = Me.Opacity - 0.1
         If Me.Opacity = 0 Then
+            Timer.Enabled = False
             blnClose = True
             Me.Close()
         End If
@@ -60,6 +61,7 @@ Public Class frmAboutUs : Inherits DevExpress.XtraEditors.XtraForm
         On Error Resume Next
         If blnClose = False Then
             e.Cancel = True
+            Timer.SynchronizingObject = Me
             Timer.Interval = 60
             Timer.Enabled = True
         End If

@@ -46,6 +46,7 @@ Public Class frmSettings
         ' it and restarting the fade.
         If Me.Opacity = 0 Then
             'close the form after the opacity translucency has reached 0
+            Timer.Enabled = False
             blnClose = True
             Me.Close()
         End If
@@ -53,10 +54,8 @@ Public Class frmSettings
 #Region "Save/Reset current settings"
     ''' <summary>
     ''' Validation runs only when at least one server exists. It stops at the first failure,
-    ''' switching to the first tab and focusing the box at fault. Val reads leading digits, so an
-    ''' empty port or "abc" gives 0 and is rejected. "119x" gives 119 and passes, but its later
-    ''' CType conversion fails; under On Error Resume Next that one assignment is skipped and the
-    ''' old port is kept.
+    ''' switching to the first tab and focusing the box at fault. An empty port, "abc" or "119x",
+    ''' which is not a number, is rejected, as is 0.
     ''' </summary>
     Private Sub SaveSettings()
         'this sub validates the settings on the form and then writes them to the hard drive.
@@ -75,7 +74,7 @@ Public Class frmSettings
                 txtNewsServerAddress.Select()
                 MsgBox("Please enter the news server address")
                 Exit Sub
-            ElseIf Val(txtPort.Text) = 0 Then
+            ElseIf Val(txtPort.Text) = 0 OrElse Not IsNumeric(txtPort.Text) Then
                 TabControl1.SelectedIndex = 0
                 txtPort.Select()
                 MsgBox("Please enter a numerical value for the news server port number", MsgBoxStyle.Information)
@@ -264,6 +263,7 @@ Public Class frmSettings
             e.Cancel = True
             ' Because the close is cancelled here, Cancel, Save and the window's close box all
             ' reach this path and fade the same way.
+            Timer.SynchronizingObject = Me
             Timer.Interval = 60
             Timer.Enabled = True
         End If

@@ -20,6 +20,7 @@ Public Class frmTips
         ' Each tick lowers opacity by 0.1, so about ten 60 ms ticks fade the form out before this
         ' closes it for good.
         If Me.Opacity = 0 Then
+            Timer.Enabled = False
             blnClose = True
             Me.Close()
         End If
@@ -32,6 +33,7 @@ Public Class frmTips
     Private Sub frmTips_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If blnClose = False Then
             e.Cancel = True
+            Timer.SynchronizingObject = Me
             Timer.Interval = 60
             Timer.Enabled = True
         End If

@@ -97,6 +97,25 @@ Public Class MainWindowItemsTests
     End Sub
 
     <Fact>
+    Public Sub AboutClosesWithOKAfterItsFade()
+        Dim closed As Boolean = False
+        WithMainWindow(
+            Sub(main)
+                Using dialogs As New ModalDialogs()
+                    dialogs.OnForm(Of frmAboutUs)(Sub(f)
+                                                      StartTests.WithThreadChecks(Sub()
+                                                                                      f.cmdOK.PerformClick()
+                                                                                      closed = StartTests.WaitUntil(Function() Not f.Visible)
+                                                                                  End Sub)
+                                                      If Not closed Then f.Dispose()
+                                                  End Sub)
+                    main.mnuAboutPostAssistant.PerformClick()
+                End Using
+            End Sub)
+        Assert.True(closed)
+    End Sub
+
+    <Fact>
     Public Sub ScheduleRefusesAValueThatIsNotADate()
         WithMainWindow(
             Sub(main)

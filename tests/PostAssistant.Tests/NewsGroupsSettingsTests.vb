@@ -196,8 +196,10 @@ Public Class NewsGroupsSettingsTests
             End Using
             Assert.Equal({"First"}, SavedSettings().NewsServers.Select(Function(n) n.NewsServerDisplayName))
             Assert.Equal(1, s.cboNewsServers.Items.Count)
-            s.cmdCancel.PerformClick()
-            WaitFor(Function() s.IsDisposed)
+            StartTests.WithThreadChecks(Sub()
+                                            s.cmdCancel.PerformClick()
+                                            WaitFor(Function() s.IsDisposed)
+                                        End Sub)
         End Using
     End Sub
 

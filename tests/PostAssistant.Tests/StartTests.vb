@@ -69,6 +69,17 @@ Public Class StartTests
         End Try
     End Sub
 
+    ''' <summary>Runs the action with the check for calls from other threads on, as .NET has it under a debugger.</summary>
+    Friend Shared Sub WithThreadChecks(action As Action)
+        Dim old As Boolean = Control.CheckForIllegalCrossThreadCalls
+        Control.CheckForIllegalCrossThreadCalls = True
+        Try
+            action()
+        Finally
+            Control.CheckForIllegalCrossThreadCalls = old
+        End Try
+    End Sub
+
     <Fact>
     Public Sub StartShowsTheReminderThenTheSplashAndTheMainWindow()
         Dim atReminder As String = Nothing
@@ -80,6 +91,12 @@ Public Class StartTests
                     If Not WaitUntil(Function() MainFormLoaded, 1) Then GetType(Form).GetMethod("OnActivated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main, {EventArgs.Empty})
                     Assert.True(WaitUntil(Function() Not Application.OpenForms.OfType(Of frmSplash).Any()))
                     Assert.True(Application.OpenForms.OfType(Of frmTips).Any(Function(f) f.Visible))
+                    ' Close fades the tips out, then closes them.
+                    Dim tips As frmTips = Application.OpenForms.OfType(Of frmTips).Single()
+                    WithThreadChecks(Sub()
+                                         tips.cmdClose.PerformClick()
+                                         Assert.True(WaitUntil(Function() tips.IsDisposed))
+                                     End Sub)
 
                     Dim top As List(Of ToolStrip) = main.barDockControlTop.Controls.OfType(Of ToolStrip).ToList()
                     Assert.Equal({"File", "Tools", "Settings", "Help"}, top.OfType(Of MenuStrip).Single().Items.Cast(Of ToolStripItem).Select(Function(i) i.Text))
