@@ -69,7 +69,7 @@ Public Class frmNewsServerConfig
         End If
 
 
-        If Val(txtPort.Text) = 0 Then
+        If Val(txtPort.Text) = 0 OrElse Not IsNumeric(txtPort.Text) Then
             txtPort.Select()
             MsgBox("Please enter a numerical value for the news server port number", MsgBoxStyle.Information)
             Exit Sub
@@ -130,7 +130,7 @@ Public Class frmNewsServerConfig
             End If
 
 
-            If Val(txtPort.Text) = 0 Then
+            If Val(txtPort.Text) = 0 OrElse Not IsNumeric(txtPort.Text) Then
                 txtPort.Select()
                 MsgBox("Please enter a numerical value for the news server port number", MsgBoxStyle.Information)
                 Exit Sub
