@@ -13,8 +13,8 @@ Public Class FindNote
     Dim CurrentTextPos As Integer = 0
 
     ''' <summary>
-    ''' The search is always case-sensitive, so "Note" does not match "note". Returns the index of
-    ''' the first match at or after start.
+    ''' The search is case-sensitive only when Match Case is ticked, so "Note" then does not match
+    ''' "note". Returns the index of the first match at or after start.
     ''' </summary>
     Public Function FindMyText(ByVal text As String, ByVal start As Integer) As Integer
         ' Return value is -1 if text was not found.
@@ -33,7 +33,7 @@ Public Class FindNote
         If text.Length > 0 And start >= 0 Then
 
             ' Obtain the location of the search string in oRichTextBox.
-            Dim indexToText As Integer = oRichTextBox.Find(text, start, RichTextBoxFinds.MatchCase)
+            Dim indexToText As Integer = oRichTextBox.Find(text, start, If(chkMathCase.Checked, RichTextBoxFinds.MatchCase, RichTextBoxFinds.None))
 
             ' Determine whether the text was found in oRichTextBox.
             If indexToText >= 0 Then
@@ -54,8 +54,10 @@ Public Class FindNote
     End Function
 
     Private Sub btnFind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFind.Click
-        ' Every click searches from position 0, so repeated clicks report the same first match.
-        MsgBox(Me.FindMyText(Me.txtFind.Text, 0).ToString)
+        ' Each click searches on from just after the last match; after -1 the next starts at 0 again.
+        Dim found As Integer = Me.FindMyText(Me.txtFind.Text, CurrentTextPos)
+        CurrentTextPos = found + 1
+        MsgBox(found.ToString)
     End Sub
 
 End Class

@@ -2,10 +2,10 @@ Imports System.Drawing.Printing
 ''' <summary>
 ''' The control wraps a printable rich text box with a toolbar for new, open, save, print, font,
 ''' clipboard, undo, redo and find. Fname is shared by the open and save routines: Save writes
-''' straight to it when set and otherwise falls through to SaveAs, and both Open and SaveAs shrink
-''' it to the part after the last backslash. Printing, preview and page setup all use
-''' PrintDocument1, whose PrintPage handler renders pages starting from the offset kept in
-''' checkPrint.
+''' straight to it when set and otherwise falls through to SaveAs, both Open and SaveAs set it to
+''' the full path of the file read or written, and New clears it with the text. Printing, preview
+''' and page setup all use PrintDocument1, whose PrintPage handler renders pages starting from the
+''' offset kept in checkPrint.
 ''' </summary>
 Public Class TextEditor
     Inherits System.Windows.Forms.UserControl
@@ -78,8 +78,8 @@ Public Class TextEditor
         NewTextDoc()
     End Sub
     ''' <summary>
-    ''' Yes saves but leaves the text in place, No clears it, and Cancel or any other reply changes
-    ''' nothing; an unmodified box is cleared without asking.
+    ''' Yes saves but leaves the text in place, No clears it and the name, and Cancel or any other
+    ''' reply changes nothing; an unmodified box is cleared without asking.
     ''' </summary>
     Private Sub NewTextDoc()
         Dim iReply As Integer
@@ -93,10 +93,12 @@ Public Class TextEditor
                 Me.Save()
             ElseIf iReply = vbNo Then
                 txtTextMessage.Text = ""
+                Fname = ""
 
             End If
         Else
             txtTextMessage.Text = ""
+            Fname = ""
 
             txtTextMessage.Modified = False
         End If
@@ -117,21 +119,18 @@ Public Class TextEditor
 
     End Sub
     Public Sub SaveAs()
-        Dim i, d As Integer
         On Error Resume Next
 
         ' The chosen name always gets ".rtf" appended, so the default "doc1" is written as
         ' "doc1.rtf", whatever filter was picked.
+        ' Fname keeps the full path of the file written, so a later Save writes to it; a file that
+        ' cannot be written leaves the name and the modified flag as they were.
         If dlgSave.ShowDialog() = DialogResult.OK Then
-            Fname = dlgSave.FileName
-            txtTextMessage.SaveFile(Fname & ".rtf")
-
-            ' For "C:\notes\doc1", i is 8 and d is 13 - 9 = 4, so Fname becomes "doc1"; without a
-            ' backslash i is -1 and the whole name is kept.
-            i = Fname.LastIndexOf("\")
-            d = Fname.Length - (i + 1)
-            Fname = Microsoft.VisualBasic.Right(Fname, d)
-            txtTextMessage.Modified = False
+            txtTextMessage.SaveFile(dlgSave.FileName & ".rtf")
+            If Err.Number = 0 Then
+                Fname = dlgSave.FileName & ".rtf"
+                txtTextMessage.Modified = False
+            End If
 
         End If
 
@@ -170,7 +169,7 @@ Public Class TextEditor
         SaveAs()
     End Sub
     Private Sub OpenTextFile()
-        Dim iReply As Integer, i, d As Integer
+        Dim iReply As Integer
 
         On Error Resume Next
 
@@ -199,15 +198,13 @@ Public Class TextEditor
 
         If dlgOpen.ShowDialog() = DialogResult.OK Then
 
-            Fname = dlgOpen.FileName
-
-            txtTextMessage.LoadFile(Fname)
-
-            ' Same trimming as in SaveAs: only the name after the last backslash is kept in Fname.
-            i = Fname.LastIndexOf("\")
-            d = Fname.Length - (i + 1)
-            Fname = Microsoft.VisualBasic.Right(Fname, d)
-            txtTextMessage.Modified = False
+            ' As in SaveAs, Fname keeps the full path, and only a file that loads is adopted.
+            Err.Clear()
+            txtTextMessage.LoadFile(dlgOpen.FileName)
+            If Err.Number = 0 Then
+                Fname = dlgOpen.FileName
+                txtTextMessage.Modified = False
+            End If
         End If
 
 

@@ -149,6 +149,64 @@ Public Class LogsToolsTests
     End Sub
 
     <Fact>
+    Public Sub TextEditorFindsOnAndSavesToTheFileItOpenedOrSaved()
+        Dim dir As String = Path.Combine(Path.GetTempPath(), "Ed" & Now.Ticks)
+        Dim p As Func(Of String, String) = Function(n) Path.Combine(dir, n)
+        Directory.CreateDirectory(p("d.rtf"))
+        Dim other As New RichTextBox With {.Text = "other"}
+        other.SaveFile(p("b.rtf"))
+        File.WriteAllText(p("e.rtf"), "{\rtf1 \'zz}")
+        Dim read As Func(Of String, String) = Function(n)
+                                                   Dim box As New RichTextBox
+                                                   box.LoadFile(p(n))
+                                                   Return box.Text.TrimEnd()
+                                               End Function
+        Using dialogs As New ModalDialogs("OK", "OK", "OK", "No"), main As New frmMain()
+            main.Show()
+            Dim ed As TextEditor = main.txtLogs, text As RichTextBox = ed.txtTextMessage
+            Try
+                ' Find Next goes on past each match, then reports -1.
+                text.Text = "ab-ab"
+                ed.tbFindReplace.PerformClick()
+                Dim find As FindNote = Application.OpenForms.OfType(Of FindNote).Single()
+                find.txtFind.Text = "ab"
+                For i As Integer = 1 To 3
+                    find.btnFind.PerformClick()
+                Next
+                find.Close()
+                Assert.Equal({"0", "3", "-1"}, dialogs.Texts)
+
+                ' Save writes to the file Save As wrote, or Open read; after New it asks for a name again.
+                dialogs.OnForm(ChooseFiles(p("a"), dir & "\b.rtf", p("c"), p("e.rtf"), p("d")))
+                ed.mnuSaveAs.PerformClick()
+                text.Text = "saved again"
+                ed.mnuSave.PerformClick()
+                Assert.Equal("saved again", read("a.rtf"))
+                ed.tbOpen.PerformClick()
+                text.Text = "other edited"
+                ed.mnuSave.PerformClick()
+                Assert.Equal("other edited", read("b.rtf"))
+                ed.tbNew.PerformClick()
+                text.Text = "new"
+                ed.mnuSave.PerformClick()
+                Assert.Equal({"other edited", "new"}, {read("b.rtf"), read("c.rtf")})
+
+                ' An Open that cannot read (No to saving first), or a Save As that cannot write (d.rtf is a
+                ' folder), keeps the name and the modified flag.
+                text.Modified = True
+                ed.tbOpen.PerformClick()
+                ed.mnuSaveAs.PerformClick()
+                Assert.True(text.Modified)
+                text.Text = "kept"
+                ed.mnuSave.PerformClick()
+                Assert.Equal({"kept", "{\rtf1 \'zz}"}, {read("c.rtf"), File.ReadAllText(p("e.rtf"))})
+            Finally
+                Directory.Delete(dir, True)
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub RegistrationRefusesEmptyFieldsAndAWrongCode()
         Using dialogs As New ModalDialogs(), main As New frmMain()
             main.Show()
