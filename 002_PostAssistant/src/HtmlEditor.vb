@@ -37,10 +37,11 @@ Public Class HtmlEditor
 
     Private Sub HtmlEditor_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         ' The two size and heading combos are plain controls, not bar items. This handler keeps
-        ' them at a fixed offset of 26 from the panel's Top each time the panel is resized.
+        ' them 26 below the panel's own top (their positions are within the panel) each time the
+        ' panel is resized.
         On Error Resume Next
-        cboSize.Top = Me.Top + 26
-        cboHeadingSize.Top = Me.Top + 26
+        cboSize.Top = 26
+        cboHeadingSize.Top = 26
     End Sub
 
     ''' <summary>

@@ -178,15 +178,15 @@ Public Class frmMessage
     End Sub
 
     ''' <summary>
-    ''' Name matching is exact and case-sensitive against the trimmed row text, so "Post" and "post"
-    ''' count as different names.
+    ''' Name matching ignores case against the trimmed row text, so "Post" and "post" count as the
+    ''' same name: on Windows both name one .ini file.
     ''' </summary>
     Private Sub UpdateProjectList()
         On Error Resume Next
         Dim Found As Boolean = False
         Dim i As Integer
         For i = 0 To MessageListView.Items.Count - 1
-            If txtMessageName.Text = Trim(MessageListView.Items.Item(i).Text) Then
+            If StrComp(txtMessageName.Text, Trim(MessageListView.Items.Item(i).Text), CompareMethod.Text) = 0 Then
                 Found = True
             End If
         Next
@@ -214,8 +214,9 @@ Public Class frmMessage
     ''' Builds a MessageSettings from every control, serializes it to StartupPath\&lt;name&gt;.ini
     ''' and closes the form. Subjects come from the combo items only when there are two or more;
     ''' otherwise only the typed text is saved, so one item "A" with the text changed to "B" stores
-    ''' just "B". When an edit changes the name, the old file is deleted first; errors are resumed,
-    ''' so a failed delete still lets the new file be written.
+    ''' just "B". An edit may not take the name of another listed message. When an edit changes the
+    ''' name, the old file is deleted after the new one is written; a failed write is shown and keeps
+    ''' the form open, the old file and the list as they were.
     ''' </summary>
     Private Sub SaveMessage()
         On Error Resume Next
@@ -225,7 +226,13 @@ Public Class frmMessage
             MessageName = Application.StartupPath + "\" + txtMessageName.Text + ".ini"
         Else
             If Trim(MessageListView.Items(SelectedIndex).Text) <> txtMessageName.Text Then
-                Kill(Application.StartupPath + "\" + Trim(MessageListView.Items(SelectedIndex).Text) + ".ini")
+                For intLoop = 0 To MessageListView.Items.Count - 1
+                    If intLoop <> SelectedIndex And StrComp(txtMessageName.Text, Trim(MessageListView.Items.Item(intLoop).Text), CompareMethod.Text) = 0 Then
+                        MsgBox("The message name " + txtMessageName.Text + " already exists!  Please choose another name.", MsgBoxStyle.OkOnly, Nothing)
+                        txtMessageName.Select()
+                        Exit Sub
+                    End If
+                Next
             End If
             MessageName = Application.StartupPath + "\" + txtMessageName.Text + ".ini"
         End If
@@ -276,7 +283,16 @@ Public Class frmMessage
             .yEncodedFileSizeType = Attachments1.cboEncodedFileSize.SelectedIndex
         End With
 
+        Err.Clear()
         ProjectSerializer.Serialize(MessageName, MessageSettings)
+        If Err.Number <> 0 Then
+            MsgBox(Err.Description, MsgBoxStyle.Exclamation)
+            If NewMessage = True Then MessageListView.Items.RemoveAt(MessageListView.Items.Count - 1)
+            Exit Sub
+        End If
+        If NewMessage = False And StrComp(Trim(MessageListView.Items(SelectedIndex).Text), txtMessageName.Text, CompareMethod.Text) <> 0 Then
+            Kill(Application.StartupPath + "\" + Trim(MessageListView.Items(SelectedIndex).Text) + ".ini")
+        End If
 
         ' A new message already received its row in UpdateProjectList, so only edits refresh the
         ' existing row here.

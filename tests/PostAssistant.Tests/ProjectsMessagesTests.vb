@@ -277,13 +277,13 @@ Public Class ProjectsMessagesTests
     Public Sub MessageProjectAndSenderChecksRefuseBadInput()
         Dim signature As String = Path.GetTempFileName()
         Using New ProgramFolder()
-            ' Subject, name, signature file: each try fails one check.
+            ' Subject, name, signature file: each try fails one check (a name taken in any case too).
             Dim m As New frmMessage With {.NewMessage = True}
             m.MessageListView.Items.Add(" Taken")
             m.Show()
             Using dialogs As New ModalDialogs()
                 For Each t As String() In {New String() {"", "Name", ""}, New String() {"Subject", "", ""}, New String() {"Subject", "a/b", ""},
-                                           New String() {"Subject", "Taken", ""}, New String() {"Subject", "Name", signature & ".missing"}}
+                                           New String() {"Subject", "Taken", ""}, New String() {"Subject", "TAKEN", ""}, New String() {"Subject", "Name", signature & ".missing"}}
                     m.cboSubjectList.Text = t(0)
                     m.txtMessageName.Text = t(1)
                     m.txtSignatureFile.Text = t(2)
@@ -292,6 +292,7 @@ Public Class ProjectsMessagesTests
                 Assert.Equal({"Subject missing! Please enter a subject for the message", "Messege name is required!",
                               "Message name can't contain any of the following caracters: /\:*?<>|",
                               "The message name Taken already exists!  Please choose another name.",
+                              "The message name TAKEN already exists!  Please choose another name.",
                               "The signature file needs to point to an actual file!"}, dialogs.Texts)
             End Using
             Assert.True(m.Visible)
@@ -308,6 +309,23 @@ Public Class ProjectsMessagesTests
                               "The project name Taken already exists!  Please choose another name."}, dialogs.Texts)
             End Using
             Assert.Empty(Directory.GetFiles(Application.StartupPath, "*.ini"))
+
+            ' An edit may not rename to another message's name; a name the disk refuses keeps the form and the old file.
+            ProjectSerializer.Serialize(Beside("Mine.ini"), New MessageSettings)
+            Dim edit As New frmMessage With {.SelectedIndex = 1}
+            edit.MessageListView.Items.AddRange({New ListViewItem(" Taken"), New ListViewItem(" Mine")})
+            edit.Show()
+            Using dialogs As New ModalDialogs()
+                For Each name As String In {"taken", New String("x"c, 300)}
+                    edit.cboSubjectList.Text = "Subject"
+                    edit.txtMessageName.Text = name
+                    edit.tbSaveMessage.PerformClick()
+                Next
+                Assert.Equal("The message name taken already exists!  Please choose another name.", dialogs.Texts(0))
+                Assert.Equal(2, dialogs.Texts.Count)
+            End Using
+            Assert.True(edit.Visible)
+            Assert.Equal({"Mine.ini"}, Directory.GetFiles(Application.StartupPath, "*.ini").Select(Function(f) Path.GetFileName(f)))
 
             ' Only "name <address>" lines with a real address are kept as senders.
             gSenderList = New List(Of String) From {"Old <old@example.com>"}
