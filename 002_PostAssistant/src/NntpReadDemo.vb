@@ -77,6 +77,8 @@ Partial Friend Class NntpReadDemo
     Private Sub lvwArticles_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvwArticles.SelectedIndexChanged
         If lvwArticles.SelectedItems.Count > 0 Then
             txtMessage.Text = ""
+            lstAttachments.Items.Clear()
+            arrTempfiles.Clear()
             Nntp1.CurrentArticle = lvwArticles.SelectedItems(0).Text
             txtMessage.Text = ""
             Nntp1.LocalFile = IO.Path.GetTempPath() & "art.txt"
@@ -147,7 +149,10 @@ Partial Friend Class NntpReadDemo
         myCompose.tbNewsgroups.Text = txtGroup.Text
         myCompose.tbBody.Text = ""
         myCompose.ShowDialog()
-        If (myCompose.cancelled) Then Exit Sub
+        If (myCompose.cancelled) Then
+            myCompose.Dispose()
+            Exit Sub
+        End If
         Mime1.ResetData()
         Mime1.Parts.Add(New nsoftware.IPWorks.MIMEPart)
         Mime1.Parts(0).DecodedString = myCompose.tbBody.Text
@@ -173,7 +178,7 @@ Partial Friend Class NntpReadDemo
         Nntp1.ArticleReferences = ""
         Nntp1.PostArticle()
         MessageBox.Show("Message Sent")
-        myCompose = Nothing
+        myCompose.Dispose()
     End Sub
 
     ''' <summary>
@@ -189,34 +194,38 @@ Partial Friend Class NntpReadDemo
         myCompose.tbNewsgroups.Text = txtGroup.Text
         myCompose.tbBody.Text = txtMessage.Text
         myCompose.ShowDialog()
-        If (myCompose.cancelled) Then Exit Sub
+        If (myCompose.cancelled) Then
+            myCompose.Dispose()
+            Exit Sub
+        End If
 
         Nntp1.ArticleFrom = myCompose.tbFrom.Text
         Nntp1.ArticleText = myCompose.tbBody.Text
         Nntp1.ArticleSubject = myCompose.tbSubject.Text
         Nntp1.OtherHeaders = ""
         ' The selected row index looks up both hashtables. When the article has no References, its
-        ' own Message-ID is used. Otherwise its References value is passed on as it is.
+        ' own Message-ID is used. Otherwise its own Message-ID is added after its References.
         If myArticleRefs.Item(lvwArticles.SelectedItems(0).Index) = "" Then
 
             Nntp1.ArticleReferences = CStr(myArticles.Item(lvwArticles.SelectedItems(0).Index))
         Else
-            Nntp1.ArticleReferences = CStr(myArticleRefs.Item(lvwArticles.SelectedItems(0).Index))
+            Nntp1.ArticleReferences = CStr(myArticleRefs.Item(lvwArticles.SelectedItems(0).Index)) & " " & CStr(myArticles.Item(lvwArticles.SelectedItems(0).Index))
         End If
         Nntp1.PostArticle()
         MessageBox.Show("Message Sent")
-        myCompose = Nothing
+        myCompose.Dispose()
     End Sub
 
     ''' <summary>
     ''' Puts the raw headers and body in the message box before decoding, so that text stays visible
-    ''' if decoding throws.
+    ''' if decoding throws. The first HTML part without a file name, decoded, then takes its place.
     ''' </summary>
     Private Sub MimeDecode(ByVal EntityHeaders As String, ByVal Entity As String)
         Dim myMime As New nsoftware.IPWorks.Mime
         myMime.MessageHeadersString = EntityHeaders
         myMime.Message = Entity
-        txtMessage.Text = EntityHeaders & vbCrLf & vbCrLf & Entity
+        Dim strRaw As String = EntityHeaders & vbCrLf & vbCrLf & Entity
+        txtMessage.Text = strRaw
         Try
             myMime.DecodeFromString()
         Catch ex As Exception
@@ -227,9 +236,9 @@ Partial Friend Class NntpReadDemo
         For i = 0 To myMime.Parts.Count - 1
 
             Dim aHeaders As String = myMime.Parts(i).Headers
-            ' A part with a Content-ID header is listed under the name that follows "name=" in its
-            ' content-type attributes, with the quotes removed.
-            If aHeaders.ToLower().Contains("content-id") Then
+            ' A part with a Content-ID header and a name is listed under the name that follows "name="
+            ' in its content-type attributes, with the quotes removed.
+            If aHeaders.ToLower().Contains("content-id") And InStr(myMime.Parts(i).ContentTypeAttr, "name=", CompareMethod.Text) > 0 Then
                 Dim splits() As String = Split(myMime.Parts(i).ContentTypeAttr, "name=", , CompareMethod.Text)
                 Dim filename As String = Replace(splits(1), Chr(34), "", 1, splits(1).Length, CompareMethod.Text)
                 lstAttachments.Items.Add(filename)
@@ -242,7 +251,7 @@ Partial Friend Class NntpReadDemo
             End If
 
 
-            If txtMessage.Text = "" And myMime.Parts(i).Filename = "" And LCase(myMime.Parts(i).ContentType) = "text/html" Then
+            If txtMessage.Text = strRaw And myMime.Parts(i).Filename = "" And LCase(myMime.Parts(i).ContentType) = "text/html" Then
                 Dim mylcase As String = LCase(myMime.Parts(i).ContentTypeAttr)
                 ' Charset example: the attributes 'charset="utf-8"; format=flowed' are cut after
                 ' "charset=", then at ";", and the quotes and spaces are removed, leaving utf-8.
@@ -274,12 +283,13 @@ Partial Friend Class NntpReadDemo
     End Sub
 
     ''' <summary>
-    ''' Asks for a target name, then moves the decoded temp file there with Rename.
+    ''' Asks for a target name, then moves the decoded temp file there with Rename; Cancel moves
+    ''' nothing.
     ''' </summary>
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         If lstAttachments.SelectedIndex <> -1 Then
             SaveFileDialog1.FileName = CStr(lstAttachments.SelectedItem)
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             Rename(CStr(arrTempfiles.Item(lstAttachments.SelectedIndex)), SaveFileDialog1.FileName)
 
         Else

@@ -20,7 +20,7 @@ Public Class NewsReaderTests
                 reader.cmdConnect.PerformClick()
                 Dim before As Integer = reader.lvwArticles.Items.Count
 
-                dialogs.OnForm(LogsToolsTests.ChooseFiles(attachment, saved))
+                dialogs.OnForm(LogsToolsTests.ChooseFiles(attachment))
                 dialogs.OnForm(Of Compose)(
                     Sub(c) LogsToolsTests.Later(c,
                         Sub()
@@ -46,6 +46,22 @@ Public Class NewsReaderTests
                 Dim messageId As String = CStr(posted.Tag)
                 Assert.StartsWith("<", messageId)
                 reader.lstAttachments.SelectedIndex = reader.lstAttachments.Items.IndexOf(tag & ".bin")
+                ' Cancelled, the save leaves the decoded file where it is.
+                Dim decoded As String = CStr(temps(reader.lstAttachments.SelectedIndex)), cancelOnce As Boolean = True
+                dialogs.OnForm(Function(f As Form)
+                    If f.GetType().Name <> "DialogForm" OrElse Not cancelOnce Then Return False
+                    cancelOnce = False
+                    LogsToolsTests.Later(f, Sub()
+                        LogsToolsTests.Pump(0.5)
+                        f.Controls.OfType(Of Button).Single(Function(b) b.Text = "Cancel").PerformClick()
+                    End Sub)
+                    Return True
+                End Function)
+                reader.cmdSave.PerformClick()
+                Assert.True(File.Exists(decoded))
+                ' The same dialog comes again: the dialogs see it hidden first.
+                LogsToolsTests.Pump(0.2)
+                dialogs.OnForm(LogsToolsTests.ChooseFiles(saved))
                 reader.cmdSave.PerformClick()
                 Assert.Equal(File.ReadAllBytes(attachment), File.ReadAllBytes(saved))
 
@@ -57,7 +73,27 @@ Public Class NewsReaderTests
                 Assert.Contains("References: " & messageId, reader.txtMessage.Text)
                 Assert.Contains("Reply to " & tag, reader.txtMessage.Text)
                 Assert.DoesNotContain("multipart", reader.txtMessage.Text)
-                Assert.Equal({"Message Sent", "Message Sent"}, dialogs.Texts)
+
+                ' A reply to the reply refers to both articles.
+                Dim replyId As String = CStr(reply.Tag)
+                reader.bReply.PerformClick()
+                reader.cmdGo.PerformClick()
+                reader.lvwArticles.Items.Cast(Of ListViewItem).Single(Function(r) r.SubItems(1).Text = "RE: RE: Compose " & tag).Selected = True
+                Assert.Contains("References: " & messageId & " " & replyId, reader.txtMessage.Text)
+
+                ' An HTML article shows its body decoded.
+                Using poster As New nsoftware.IPWorks.Nntp With {.NewsServer = "127.0.0.1", .ArticleFrom = "Reader Test <reader@example.com>", .ArticleSubject = "Html " & tag}
+                    poster.Connect()
+                    poster.CurrentGroup = "local.test"
+                    poster.OtherHeaders = "MIME-Version: 1.0" & vbCrLf & "Content-Type: text/html; charset=utf-8" & vbCrLf & "Content-Transfer-Encoding: base64"
+                    poster.ArticleText = Convert.ToBase64String(Text.Encoding.UTF8.GetBytes("<p>Html " & tag & "</p>"))
+                    poster.PostArticle()
+                    poster.Disconnect()
+                End Using
+                reader.cmdGo.PerformClick()
+                reader.lvwArticles.Items.Cast(Of ListViewItem).Single(Function(r) r.SubItems(1).Text = "Html " & tag).Selected = True
+                Assert.Equal("<p>Html " & tag & "</p>", reader.txtMessage.Text)
+                Assert.Equal({"Message Sent", "Message Sent", "Message Sent"}, dialogs.Texts)
             Finally
                 For Each f As String In temps.Cast(Of String).Concat({attachment, saved, Path.GetTempPath() & "art.txt"})
                     File.Delete(f)
