@@ -299,7 +299,7 @@ Public Class NewsGroups
     End Sub
 
     Private Sub LoadGroups()
-        Settings.LoadSettings(Me.miSelectedGroupIndex)
+        Settings.LoadSettings(Me.cboNewsServers.SelectedIndex)
         Me.CrossThreadPopulateGroupsList()
     End Sub
 

@@ -36,7 +36,7 @@ Module modProgramSettings
         Dim fileName As String = Application.StartupPath & "\settings.ini"
 
         ' Open a file
-        Dim myFile As New FileStream(fileName, FileMode.Open)
+        Dim myFile As New FileStream(fileName, FileMode.Open, FileAccess.Read)
 
 
         Dim p As New ProgramSettings.Settings
