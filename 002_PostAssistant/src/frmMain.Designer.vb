@@ -30,7 +30,7 @@ Partial Class frmMain
         Me.mnuServerLogs = New DevExpress.XtraBars.BarSubItem
         Me.mnuServerLogViewer = New DevExpress.XtraBars.BarButtonItem
         Me.mnuLogsSaveServerLogs = New DevExpress.XtraBars.BarButtonItem
-        Me.mnuLogsPrintPreveiewServerLogs = New DevExpress.XtraBars.BarButtonItem
+        Me.mnuLogsPrintPreviewServerLogs = New DevExpress.XtraBars.BarButtonItem
         Me.mnuLogsPrintServerLogs = New DevExpress.XtraBars.BarButtonItem
         Me.mnuSessionLogs = New DevExpress.XtraBars.BarSubItem
         Me.mnuSessionLogViewer = New DevExpress.XtraBars.BarButtonItem
@@ -41,7 +41,7 @@ Partial Class frmMain
         Me.mnuLogsSavePostProgressLogs = New DevExpress.XtraBars.BarButtonItem
         Me.mnuLogsPrintPostProgressLogs = New DevExpress.XtraBars.BarButtonItem
         Me.mnuLogsPreviewPostProgressLogs = New DevExpress.XtraBars.BarButtonItem
-        Me.mnuVeiwLogFolder = New DevExpress.XtraBars.BarButtonItem
+        Me.mnuViewLogFolder = New DevExpress.XtraBars.BarButtonItem
         Me.tbHelp = New DevExpress.XtraBars.BarLargeButtonItem
         Me.tbHome = New DevExpress.XtraBars.BarLargeButtonItem
         Me.tbYEncoder = New DevExpress.XtraBars.BarLargeButtonItem
@@ -216,7 +216,7 @@ Partial Class frmMain
         Me.BarManager1.DockControls.Add(Me.barDockControlRight)
         Me.BarManager1.Form = Me
         Me.BarManager1.Images = Me.ToolBarImageCollection
-        Me.BarManager1.Items.AddRange(New DevExpress.XtraBars.BarItem() {Me.mnuFile, Me.mnuFileExit, Me.mnuSettings, Me.mnuSettingsConfig, Me.mnuHelp, Me.mnuExit, Me.mnuUserManual, Me.BarButtonItem1, Me.mnuRegistration, Me.mnuOrderInfo, Me.mnuHomePage, Me.mnuSystemInformation, Me.mnuAboutPostAssistant, Me.BarButtonItem2, Me.BarButtonItem3, Me.BarButtonItem4, Me.tbHelp, Me.tbExitProgram, Me.tbAdd, Me.tbEdit, Me.BarLargeButtonItem1, Me.tbSettings, Me.tbSendAll, Me.tbSendChecked, Me.tbSendSelectedMess, Me.tbStop, Me.tbStartPost, Me.tbSendAllMessages, Me.tbSendCheckedMessages, Me.tbSendSelectedMessage, Me.tbHome, Me.BarLargeButtonItem2, Me.BarLargeButtonItem3, Me.tbLogs, Me.tbRefresh, Me.tbNewsReader, Me.tbYEncoder, Me.sbStatus, Me.mnuTools, Me.mnuyEncoding, Me.tbTools, Me.BarLargeButtonItem4, Me.mnuToolsNewsReader, Me.BarButtonItem6, Me.mnuSettingsTheme, Me.mnuThemeCarmel, Me.mnuThemeLilian, Me.mnuThemeOffice2007Blue, Me.mnuThemeOffice2007Black, Me.mnuThemeOffice2007Silver, Me.mnuThemeBlack, Me.mnuThemeTheAsphaltWorld, Me.mnuThemeiMaginary, Me.mnuThemeBlue, Me.s, Me.sbProgressBar1, Me.tbPrint, Me.mnuServerLogs, Me.mnuLogsPrintPreveiewServerLogs, Me.mnuLogsPrintServerLogs, Me.mnuSessionLogs, Me.mnuLogsPrintPreviewSessionLogs, Me.mnuLogsPrintSessionLogs, Me.mnuLogsSaveServerLogs, Me.mnuLogsSaveSessionLogs, Me.mnuServerLogViewer, Me.mnuSessionLogViewer, Me.mnuToolsTextEditor, Me.mnuBackupSettings, Me.cmdRestoreSettings, Me.mnuPostProgress, Me.mnuLogsSavePostProgressLogs, Me.mnuLogsPrintPostProgressLogs, Me.mnuLogsPreviewPostProgressLogs, Me.sbProgress, Me.sbPostCount, Me.mnuVeiwLogFolder})
+        Me.BarManager1.Items.AddRange(New DevExpress.XtraBars.BarItem() {Me.mnuFile, Me.mnuFileExit, Me.mnuSettings, Me.mnuSettingsConfig, Me.mnuHelp, Me.mnuExit, Me.mnuUserManual, Me.BarButtonItem1, Me.mnuRegistration, Me.mnuOrderInfo, Me.mnuHomePage, Me.mnuSystemInformation, Me.mnuAboutPostAssistant, Me.BarButtonItem2, Me.BarButtonItem3, Me.BarButtonItem4, Me.tbHelp, Me.tbExitProgram, Me.tbAdd, Me.tbEdit, Me.BarLargeButtonItem1, Me.tbSettings, Me.tbSendAll, Me.tbSendChecked, Me.tbSendSelectedMess, Me.tbStop, Me.tbStartPost, Me.tbSendAllMessages, Me.tbSendCheckedMessages, Me.tbSendSelectedMessage, Me.tbHome, Me.BarLargeButtonItem2, Me.BarLargeButtonItem3, Me.tbLogs, Me.tbRefresh, Me.tbNewsReader, Me.tbYEncoder, Me.sbStatus, Me.mnuTools, Me.mnuyEncoding, Me.tbTools, Me.BarLargeButtonItem4, Me.mnuToolsNewsReader, Me.BarButtonItem6, Me.mnuSettingsTheme, Me.mnuThemeCarmel, Me.mnuThemeLilian, Me.mnuThemeOffice2007Blue, Me.mnuThemeOffice2007Black, Me.mnuThemeOffice2007Silver, Me.mnuThemeBlack, Me.mnuThemeTheAsphaltWorld, Me.mnuThemeiMaginary, Me.mnuThemeBlue, Me.s, Me.sbProgressBar1, Me.tbPrint, Me.mnuServerLogs, Me.mnuLogsPrintPreviewServerLogs, Me.mnuLogsPrintServerLogs, Me.mnuSessionLogs, Me.mnuLogsPrintPreviewSessionLogs, Me.mnuLogsPrintSessionLogs, Me.mnuLogsSaveServerLogs, Me.mnuLogsSaveSessionLogs, Me.mnuServerLogViewer, Me.mnuSessionLogViewer, Me.mnuToolsTextEditor, Me.mnuBackupSettings, Me.cmdRestoreSettings, Me.mnuPostProgress, Me.mnuLogsSavePostProgressLogs, Me.mnuLogsPrintPostProgressLogs, Me.mnuLogsPreviewPostProgressLogs, Me.sbProgress, Me.sbPostCount, Me.mnuViewLogFolder})
         Me.BarManager1.MainMenu = Me.Bar2
         Me.BarManager1.MaxItemId = 85
         Me.BarManager1.RepositoryItems.AddRange(New DevExpress.XtraEditors.Repository.RepositoryItem() {Me.RepositoryItemProgressBar1, Me.RepositoryItemPopupContainerEdit1})
@@ -329,7 +329,7 @@ Partial Class frmMain
         '
         'PopupMenuPrint
         '
-        Me.PopupMenuPrint.LinksPersistInfo.AddRange(New DevExpress.XtraBars.LinkPersistInfo() {New DevExpress.XtraBars.LinkPersistInfo(Me.mnuServerLogs), New DevExpress.XtraBars.LinkPersistInfo(Me.mnuSessionLogs), New DevExpress.XtraBars.LinkPersistInfo(Me.mnuPostProgress), New DevExpress.XtraBars.LinkPersistInfo(Me.mnuVeiwLogFolder, True)})
+        Me.PopupMenuPrint.LinksPersistInfo.AddRange(New DevExpress.XtraBars.LinkPersistInfo() {New DevExpress.XtraBars.LinkPersistInfo(Me.mnuServerLogs), New DevExpress.XtraBars.LinkPersistInfo(Me.mnuSessionLogs), New DevExpress.XtraBars.LinkPersistInfo(Me.mnuPostProgress), New DevExpress.XtraBars.LinkPersistInfo(Me.mnuViewLogFolder, True)})
         Me.PopupMenuPrint.Manager = Me.BarManager1
         Me.PopupMenuPrint.Name = "PopupMenuPrint"
         '
@@ -337,7 +337,7 @@ Partial Class frmMain
         '
         Me.mnuServerLogs.Caption = "Server Logs"
         Me.mnuServerLogs.Id = 65
-        Me.mnuServerLogs.LinksPersistInfo.AddRange(New DevExpress.XtraBars.LinkPersistInfo() {New DevExpress.XtraBars.LinkPersistInfo(Me.mnuServerLogViewer), New DevExpress.XtraBars.LinkPersistInfo(Me.mnuLogsSaveServerLogs), New DevExpress.XtraBars.LinkPersistInfo(Me.mnuLogsPrintPreveiewServerLogs, True), New DevExpress.XtraBars.LinkPersistInfo(Me.mnuLogsPrintServerLogs)})
+        Me.mnuServerLogs.LinksPersistInfo.AddRange(New DevExpress.XtraBars.LinkPersistInfo() {New DevExpress.XtraBars.LinkPersistInfo(Me.mnuServerLogViewer), New DevExpress.XtraBars.LinkPersistInfo(Me.mnuLogsSaveServerLogs), New DevExpress.XtraBars.LinkPersistInfo(Me.mnuLogsPrintPreviewServerLogs, True), New DevExpress.XtraBars.LinkPersistInfo(Me.mnuLogsPrintServerLogs)})
         Me.mnuServerLogs.Name = "mnuServerLogs"
         '
         'mnuServerLogViewer
@@ -352,11 +352,11 @@ Partial Class frmMain
         Me.mnuLogsSaveServerLogs.Id = 71
         Me.mnuLogsSaveServerLogs.Name = "mnuLogsSaveServerLogs"
         '
-        'mnuLogsPrintPreveiewServerLogs
+        'mnuLogsPrintPreviewServerLogs
         '
-        Me.mnuLogsPrintPreveiewServerLogs.Caption = "Print Preview"
-        Me.mnuLogsPrintPreveiewServerLogs.Id = 66
-        Me.mnuLogsPrintPreveiewServerLogs.Name = "mnuLogsPrintPreveiewServerLogs"
+        Me.mnuLogsPrintPreviewServerLogs.Caption = "Print Preview"
+        Me.mnuLogsPrintPreviewServerLogs.Id = 66
+        Me.mnuLogsPrintPreviewServerLogs.Name = "mnuLogsPrintPreviewServerLogs"
         '
         'mnuLogsPrintServerLogs
         '
@@ -421,11 +421,11 @@ Partial Class frmMain
         Me.mnuLogsPreviewPostProgressLogs.Id = 81
         Me.mnuLogsPreviewPostProgressLogs.Name = "mnuLogsPreviewPostProgressLogs"
         '
-        'mnuVeiwLogFolder
+        'mnuViewLogFolder
         '
-        Me.mnuVeiwLogFolder.Caption = "View Log Folder"
-        Me.mnuVeiwLogFolder.Id = 84
-        Me.mnuVeiwLogFolder.Name = "mnuVeiwLogFolder"
+        Me.mnuViewLogFolder.Caption = "View Log Folder"
+        Me.mnuViewLogFolder.Id = 84
+        Me.mnuViewLogFolder.Name = "mnuViewLogFolder"
         '
         'tbHelp
         '

@@ -25,11 +25,11 @@ Partial Public Class frmMain
     Private Sub yEncodeAttachments(ByVal MessageIndex As Short, ByVal FileName As String, Optional ByVal SplitCount As Short = 1)
         ' Collects every encoded part of this one file, so the whole set is added to the message
         ' as a single entry.
-        Dim yEnoodedAttachmentParts As New ArrayList
+        Dim yEncodedAttachmentParts As New ArrayList
         ' Added first, so a file that fails to encode still has its (empty) entry and the list stays
         ' one entry per attachment. Encoding the same file twice adds a second entry for it.
-        oMessageSettings(MessageIndex).yEncodedAttachments.Add(yEnoodedAttachmentParts)
-        On Error GoTo ErrorHandel
+        oMessageSettings(MessageIndex).yEncodedAttachments.Add(yEncodedAttachmentParts)
+        On Error GoTo ErrorHandler
         ' Timer gives seconds since midnight as a Double, so yEndTime minus yStartTime is the
         ' encode time passed to GetTimeFromSeconds.
         Dim yStartTime As Double = DateAndTime.Timer
@@ -50,10 +50,10 @@ Partial Public Class frmMain
         Dim yEndTime As Double = DateAndTime.Timer
 
         For Each f As String In yEncodedFileParts
-            yEnoodedAttachmentParts.Add(f)
+            yEncodedAttachmentParts.Add(f)
         Next
         Dim yEncodingTime As String = ", Encode Time: " & GetTimeFromSeconds(yEndTime - yStartTime)
-        AddToLog("Finished Endoding: " & sShortFileName & ", Encoded Parts: " & yEnoodedAttachmentParts.Count & " " & yEncodingTime)
+        AddToLog("Finished Endoding: " & sShortFileName & ", Encoded Parts: " & yEncodedAttachmentParts.Count & " " & yEncodingTime)
         sbStatus.Caption = ""
         ' Clears the bar that oYenc_Progress raised during the encode.
         sbProgressBar1.EditValue = 0
@@ -61,7 +61,7 @@ Partial Public Class frmMain
         Exit Sub
 ' Any failure in Encode or the later steps lands here and shows the message. If Encode fails,
 ' the file's entry in yEncodedAttachments stays empty.
-ErrorHandel:
+ErrorHandler:
         MsgBox("yEncodeAttachments: " & Err.Description)
     End Sub
 
@@ -211,7 +211,7 @@ ErrorHandel:
         FinishedPosting = False
         LoadedEncodedAttachments = False
         mbConnectedToServer = False
-        ConnectToDifferrentNewsServer = False
+        ConnectToDifferentNewsServer = False
         mlngListProgressCount = 0
         miServerConnectTO = 0
         miDelayBetweenPostsCounter = 0
@@ -244,7 +244,7 @@ ErrorHandel:
         txtServerLogs.SaveAs()
     End Sub
 
-    Private Sub mnuLogsPrintPreveiewServerLogs_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLogsPrintPreveiewServerLogs.ItemClick
+    Private Sub mnuLogsPrintPreviewServerLogs_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLogsPrintPreviewServerLogs.ItemClick
         On Error Resume Next
         If txtServerLogs.txtTextMessage.TextLength = 0 Then
             MsgBox("There are no server logs!", MsgBoxStyle.Information)
@@ -302,7 +302,7 @@ ErrorHandel:
     ''' <summary>
     ''' The viewer gets a copy of the session log text, so edits made in it never reach txtLogs.
     ''' </summary>
-    Private Sub BarButtonItem7_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuSessionLogViewer.ItemClick
+    Private Sub mnuSessionLogViewer_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuSessionLogViewer.ItemClick
         On Error Resume Next
         If txtLogs.txtTextMessage.TextLength = 0 Then
             MsgBox("There are no session logs!", MsgBoxStyle.Information)
@@ -375,11 +375,11 @@ ErrorHandel:
     ''' than thrown to the caller.
     ''' </summary>
     Public Sub AddFilesToZip(ByVal zipFilename As String, ByVal sourceFolder As String, ByVal fileMask As String, ByVal recursive As Boolean, ByVal password As String, ByVal encMethod As Xceed.Zip.EncryptionMethod)
-        On Error GoTo ErrorHandel
+        On Error GoTo ErrorHandler
 
         ' Make sure they specified a source folder.
         If (sourceFolder.Length = 0) Then
-            ' Because On Error GoTo is active, this Throw jumps to ErrorHandel, which shows the
+            ' Because On Error GoTo is active, this Throw jumps to ErrorHandler, which shows the
             ' argument message.
             Throw New ArgumentException("You must specify a source folder from which files will be added to the zip file.", "sourceFolder")
         End If
@@ -406,7 +406,7 @@ ErrorHandel:
         diskFolder.CopyFilesTo(zip_events, "Zipping", zipFile, recursive, True, fileMask)
 
         Exit Sub
-ErrorHandel:
+ErrorHandler:
         MsgBox(Err.Description)
     End Sub
 
@@ -671,7 +671,7 @@ ErrorHandel:
         If PostingPaused Then Exit Sub
         ' A server switch always goes through the delay timer, with its counter reset, whatever
         ' the DelayBeftweenPosts setting is.
-        If ConnectToDifferrentNewsServer Then
+        If ConnectToDifferentNewsServer Then
             miDelayBetweenPostsCounter = 0
             tmrDelayBetweenPosts.Enabled = True
             Exit Sub
@@ -817,7 +817,7 @@ ErrorHandel:
         Dim swr As New IO.StreamWriter(sFullPath, False)
 
 
-        Dim sFnalLine As String = ""
+        Dim sFinalLine As String = ""
         Dim sTimeOfPost As String
         Dim iCount As Integer
 
@@ -834,8 +834,8 @@ ErrorHandel:
             ' Replaces every comma in the time of post with a space.
             sTimeOfPost = Replace(lvPostProgress.Nodes(iCount).Item("TimeOfPost"), ",", " ", 1, lvPostProgress.Nodes(iCount).Item("TimeOfPost").ToString.Length, CompareMethod.Text)
             ' Joins the six node fields with commas, in the same order as the header.
-            sFnalLine = Field(lvPostProgress.Nodes(iCount).Item("PostedOK")) & "," & Field(lvPostProgress.Nodes(iCount).Item("NewsGroup")) & "," & sTimeOfPost & "," & Field(lvPostProgress.Nodes(iCount).Item("Project")) & "," & Field(lvPostProgress.Nodes(iCount).Item("MessageName")) & "," & Field(lvPostProgress.Nodes(iCount).Item("Subject"))
-            swr.WriteLine(sFnalLine)
+            sFinalLine = Field(lvPostProgress.Nodes(iCount).Item("PostedOK")) & "," & Field(lvPostProgress.Nodes(iCount).Item("NewsGroup")) & "," & sTimeOfPost & "," & Field(lvPostProgress.Nodes(iCount).Item("Project")) & "," & Field(lvPostProgress.Nodes(iCount).Item("MessageName")) & "," & Field(lvPostProgress.Nodes(iCount).Item("Subject"))
+            swr.WriteLine(sFinalLine)
         Next
 
         swr.Close()

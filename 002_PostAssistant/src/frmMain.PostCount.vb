@@ -97,7 +97,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub mnuVeiwLogFolder_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuVeiwLogFolder.ItemClick
+    Private Sub mnuViewLogFolder_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuViewLogFolder.ItemClick
         Try
             ' Settings are loaded only when the path is still empty, and the path is then checked
             ' again.

@@ -241,19 +241,19 @@ Partial Public Class frmMain
 			iNewsServerIndex = oProjectSettings.NewsServerIndex
 		End If
 
-		' LoadSettings fills in the server values that ConnetToNewsServer reads below.
+		' LoadSettings fills in the server values that ConnectToNewsServer reads below.
 		Call LoadSettings(iNewsServerIndex)
 
 		tabMain.SelectedTabPageIndex = 1
 
-		Call ConnetToNewsServer()
+		Call ConnectToNewsServer()
 
 	End Sub
 
 	''' <summary>
 	''' Connects to the news server.
 	''' </summary>
-	Private Sub ConnetToNewsServer()
+	Private Sub ConnectToNewsServer()
 		'This is called to reset
 		'When multiple news servers are used
 		If oNNTP.Connected = True Then
@@ -706,10 +706,10 @@ Partial Public Class frmMain
 		tmrDelayBetweenPosts.Enabled = False
 		miDelayBetweenPostsCounter = 0
 		If PostingPaused Then tmrDisconnect.Enabled = True : Exit Sub
-		If oNNTP.Connected And Not ConnectToDifferrentNewsServer Then
+		If oNNTP.Connected And Not ConnectToDifferentNewsServer Then
 			Call PostArticle()
 		Else
-			ConnectToDifferrentNewsServer = False
+			ConnectToDifferentNewsServer = False
 			Call ReconnectToNewsServer()
 		End If
 	End Sub
@@ -950,7 +950,7 @@ Partial Public Class frmMain
 
 				Call LoadSettings(oMessageSettings(miMessageIndex).NewsServerIndex)
 
-				ConnectToDifferrentNewsServer = True
+				ConnectToDifferentNewsServer = True
 				tmrDisconnect.Enabled = True
 
 				Exit Sub
@@ -974,7 +974,7 @@ Partial Public Class frmMain
 
 				Call LoadSettings(oProjectSettings.NewsServerIndex)
 
-				ConnectToDifferrentNewsServer = True
+				ConnectToDifferentNewsServer = True
 				tmrDisconnect.Enabled = True
 
 				Exit Sub

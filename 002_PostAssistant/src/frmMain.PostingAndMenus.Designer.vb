@@ -36,7 +36,7 @@ Partial Class frmMain
     Friend WithEvents RepositoryItemPopupContainerEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemPopupContainerEdit
     Friend WithEvents PopupMenuPrint As DevExpress.XtraBars.PopupMenu
     Friend WithEvents mnuServerLogs As DevExpress.XtraBars.BarSubItem
-    Friend WithEvents mnuLogsPrintPreveiewServerLogs As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuLogsPrintPreviewServerLogs As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents mnuLogsPrintServerLogs As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents mnuSessionLogs As DevExpress.XtraBars.BarSubItem
     Friend WithEvents mnuLogsPrintPreviewSessionLogs As DevExpress.XtraBars.BarButtonItem

@@ -124,8 +124,8 @@ Partial Public Class frmMain
                                                  ByVal e As DevExpress.XtraBars.ItemClickEventArgs) _
                                                    Handles mnuSettingsConfig.ItemClick
 
-        Dim settings As New frmSettings
-        settings.ShowDialog()
+        Dim frmSetting As New frmSettings
+        frmSetting.ShowDialog()
     End Sub
 
 #End Region
@@ -185,11 +185,11 @@ Partial Public Class frmMain
     Private Sub AddProject()
         Dim NewItemIndex As Integer = 0
         Dim OldItemIndex As Integer = ProjectsDisplay1.lvProjects.Items.Count
-        Dim ProjectSettings As New frmProjectSettings
+        Dim frmProjectEditor As New frmProjectSettings
 
-        ProjectSettings.ProjectListView = ProjectsDisplay1.lvProjects
-        ProjectSettings.NewProject = True
-        ProjectSettings.ShowDialog()
+        frmProjectEditor.ProjectListView = ProjectsDisplay1.lvProjects
+        frmProjectEditor.NewProject = True
+        frmProjectEditor.ShowDialog()
 
         Dim CurrentProject As ProjectLists.Project
 

@@ -66,7 +66,7 @@ Partial Public Class frmMain
     Friend WithEvents imgListViewImages As DevExpress.Utils.ImageCollection
     Friend WithEvents sbProgress As DevExpress.XtraBars.BarStaticItem
     Friend WithEvents sbPostCount As DevExpress.XtraBars.BarStaticItem
-    Friend WithEvents mnuVeiwLogFolder As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuViewLogFolder As DevExpress.XtraBars.BarButtonItem
 #End Region
 
 
@@ -112,7 +112,7 @@ Partial Public Class frmMain
     ''' <summary>
     ''' All of these Boolean flags start as False.
     ''' </summary>
-    Private ConnectToDifferrentNewsServer As Boolean
+    Private ConnectToDifferentNewsServer As Boolean
     Private StopPosting As Boolean
     Private FinishedPosting As Boolean
     Private LoadedEncodedAttachments As Boolean

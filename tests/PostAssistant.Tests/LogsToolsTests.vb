@@ -90,7 +90,7 @@ Public Class LogsToolsTests
                 ' Empty lists are refused with the program's messages; an unset log folder too.
                 main.mnuLogsSaveSessionLogs.PerformClick()
                 main.mnuLogsSavePostProgressLogs.PerformClick()
-                main.mnuVeiwLogFolder.PerformClick()
+                main.mnuViewLogFolder.PerformClick()
                 Assert.Equal({"There are no session logs!", "There are no post progress logs!", "The log output folder hasn't been configured!"}, dialogs.Texts)
 
                 main.txtLogs.txtTextMessage.Text = "<12:00:00> Connected to the news server"
