@@ -57,7 +57,7 @@ Partial Class Attachments
         Me.chkLimitSizeYencodedFiles = New System.Windows.Forms.CheckBox
         Me.nudEncodedMaxFileSize = New System.Windows.Forms.NumericUpDown
         Me.cboEncodedFileSize = New System.Windows.Forms.ComboBox
-        Me.chkyEncodeAttachemts = New System.Windows.Forms.CheckBox
+        Me.chkyEncodeAttachments = New System.Windows.Forms.CheckBox
         Me.chkSendAllAttachments = New System.Windows.Forms.CheckBox
         Me.nudAttachNumber = New System.Windows.Forms.NumericUpDown
         Me.Label1 = New System.Windows.Forms.Label
@@ -293,7 +293,7 @@ Partial Class Attachments
         Me.Panel1.Controls.Add(Me.chkLimitSizeYencodedFiles)
         Me.Panel1.Controls.Add(Me.nudEncodedMaxFileSize)
         Me.Panel1.Controls.Add(Me.cboEncodedFileSize)
-        Me.Panel1.Controls.Add(Me.chkyEncodeAttachemts)
+        Me.Panel1.Controls.Add(Me.chkyEncodeAttachments)
         Me.Panel1.Controls.Add(Me.chkSendAllAttachments)
         Me.Panel1.Controls.Add(Me.nudAttachNumber)
         Me.Panel1.Controls.Add(Me.Label1)
@@ -334,16 +334,16 @@ Partial Class Attachments
         Me.cboEncodedFileSize.Size = New System.Drawing.Size(102, 21)
         Me.cboEncodedFileSize.TabIndex = 6
         '
-        'chkyEncodeAttachemts
+        'chkyEncodeAttachments
         '
-        Me.chkyEncodeAttachemts.AutoSize = True
-        Me.chkyEncodeAttachemts.BackColor = System.Drawing.Color.Transparent
-        Me.chkyEncodeAttachemts.Location = New System.Drawing.Point(17, 35)
-        Me.chkyEncodeAttachemts.Name = "chkyEncodeAttachemts"
-        Me.chkyEncodeAttachemts.Size = New System.Drawing.Size(130, 17)
-        Me.chkyEncodeAttachemts.TabIndex = 3
-        Me.chkyEncodeAttachemts.Text = "yEncode Attachments"
-        Me.chkyEncodeAttachemts.UseVisualStyleBackColor = False
+        Me.chkyEncodeAttachments.AutoSize = True
+        Me.chkyEncodeAttachments.BackColor = System.Drawing.Color.Transparent
+        Me.chkyEncodeAttachments.Location = New System.Drawing.Point(17, 35)
+        Me.chkyEncodeAttachments.Name = "chkyEncodeAttachments"
+        Me.chkyEncodeAttachments.Size = New System.Drawing.Size(130, 17)
+        Me.chkyEncodeAttachments.TabIndex = 3
+        Me.chkyEncodeAttachments.Text = "yEncode Attachments"
+        Me.chkyEncodeAttachments.UseVisualStyleBackColor = False
         '
         'chkSendAllAttachments
         '
@@ -538,7 +538,7 @@ Partial Class Attachments
     Friend WithEvents ColumnHeader10 As System.Windows.Forms.ColumnHeader
     Friend WithEvents ColumnHeader15 As System.Windows.Forms.ColumnHeader
     Friend WithEvents ColumnHeader17 As System.Windows.Forms.ColumnHeader
-    Friend WithEvents chkyEncodeAttachemts As System.Windows.Forms.CheckBox
+    Friend WithEvents chkyEncodeAttachments As System.Windows.Forms.CheckBox
     Friend WithEvents cboEncodedFileSize As System.Windows.Forms.ComboBox
     Friend WithEvents nudEncodedMaxFileSize As System.Windows.Forms.NumericUpDown
     Friend WithEvents chkLimitSizeYencodedFiles As System.Windows.Forms.CheckBox

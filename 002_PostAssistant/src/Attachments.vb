@@ -596,7 +596,7 @@ Public Class Attachments
             nudAttachNumber.Enabled = False
             nudAttachNumber.Value = lvAttachments.Items.Count
         Else
-            If chkyEncodeAttachemts.Checked = False Then
+            If chkyEncodeAttachments.Checked = False Then
                 nudAttachNumber.Enabled = True
             Else
 
@@ -670,7 +670,7 @@ Public Class Attachments
         x1 = System.Drawing.Icon.ExtractAssociatedIcon(Filepath)
         P1.Image = Nothing
         P1.Image = x1.ToBitmap
-        ' With Strech_Image False, myscale stays 1 and no border is drawn. A 32x32 icon gives X =
+        ' With Stretch_Image False, myscale stays 1 and no border is drawn. A 32x32 icon gives X =
         ' Y = 32 and Start = (96-32)/2 = 32, so after the one-pixel inset it is drawn at 33,33
         ' with size 30x30.
         adjSize(False)
@@ -715,7 +715,7 @@ Public Class Attachments
     ''' longer side fits, shrunk by BorderS and drawn on a gradient with a frame. Otherwise it is
     ''' drawn at native size on im1's transparent colour. Any error is shown in a message box.
     ''' </summary>
-    Private Sub adjSize(Optional ByVal Strech_Image As Boolean = True)
+    Private Sub adjSize(Optional ByVal Stretch_Image As Boolean = True)
         Dim myscale As Double = 1
 
         On Error GoTo ErrorHandler
@@ -730,7 +730,7 @@ Public Class Attachments
         Dim Gc As Graphics = Graphics.FromImage(B)
 
         ' The scale comes from the longer side. For a 300x200 image, myscale = 300/96 = 3.125.
-        If Strech_Image = True Then
+        If Stretch_Image = True Then
             If P1.Height > P1.Width Then
                 myscale = P1.Height / H
             Else
@@ -747,7 +747,7 @@ Public Class Attachments
         Dim Y As Integer = Math.Round(P1.Height / myscale)
 
         ' Divided by BorderS = 1.2, X becomes 80 and Y becomes 53.
-        If Strech_Image = True Then
+        If Stretch_Image = True Then
             Y = Math.Round(Y / BorderS)
             X = Math.Round(X / BorderS)
         End If
@@ -766,7 +766,7 @@ Public Class Attachments
         PBi1bp.Width = 1.5
 
         If Not P1.Image Is Nothing Then
-            If Strech_Image = True Then
+            If Stretch_Image = True Then
                 ' This pen is used only to carry the gradient brush that fills the background.
                 PBk1bp.Brush = GetBrush(W, H)
                 Gc.FillRectangle(PBk1bp.Brush, 0, 0, W, H)
@@ -856,11 +856,11 @@ ErrorHandler:
     ''' off hands them back to the user. The size-limit option is available only while yEncode is
     ''' on.
     ''' </summary>
-    Private Sub chkyEncodeAttachemts_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkyEncodeAttachemts.CheckedChanged
+    Private Sub chkyEncodeAttachments_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkyEncodeAttachments.CheckedChanged
         On Error Resume Next
-        chkLimitSizeYencodedFiles.Enabled = chkyEncodeAttachemts.Checked
+        chkLimitSizeYencodedFiles.Enabled = chkyEncodeAttachments.Checked
 
-        If chkyEncodeAttachemts.Checked = False Then
+        If chkyEncodeAttachments.Checked = False Then
             ' Unticking the limit raises its CheckedChanged handler, which disables the size
             ' inputs.
             chkLimitSizeYencodedFiles.Checked = False

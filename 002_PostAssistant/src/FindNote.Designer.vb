@@ -17,7 +17,7 @@ Partial Class FindNote
     Friend WithEvents txtFind As System.Windows.Forms.TextBox
     Friend WithEvents btnFind As System.Windows.Forms.Button
     Friend WithEvents btnReplace As System.Windows.Forms.Button
-    Friend WithEvents chkMathCase As System.Windows.Forms.CheckBox
+    Friend WithEvents chkMatchCase As System.Windows.Forms.CheckBox
     Friend WithEvents txtReplace As System.Windows.Forms.TextBox
     Friend WithEvents btnReplcaeAll As System.Windows.Forms.Button
     Friend WithEvents chkMatchWholeWord As System.Windows.Forms.CheckBox
@@ -36,7 +36,7 @@ Partial Class FindNote
         Me.txtFind = New System.Windows.Forms.TextBox
         Me.btnFind = New System.Windows.Forms.Button
         Me.btnReplace = New System.Windows.Forms.Button
-        Me.chkMathCase = New System.Windows.Forms.CheckBox
+        Me.chkMatchCase = New System.Windows.Forms.CheckBox
         Me.txtReplace = New System.Windows.Forms.TextBox
         Me.Label2 = New System.Windows.Forms.Label
         Me.btnReplcaeAll = New System.Windows.Forms.Button
@@ -76,13 +76,13 @@ Partial Class FindNote
         Me.btnReplace.TabIndex = 1
         Me.btnReplace.Text = "Replace"
         '
-        'chkMathCase
+        'chkMatchCase
         '
-        Me.chkMathCase.Location = New System.Drawing.Point(88, 112)
-        Me.chkMathCase.Name = "chkMathCase"
-        Me.chkMathCase.Size = New System.Drawing.Size(88, 16)
-        Me.chkMathCase.TabIndex = 2
-        Me.chkMathCase.Text = "Match Case"
+        Me.chkMatchCase.Location = New System.Drawing.Point(88, 112)
+        Me.chkMatchCase.Name = "chkMatchCase"
+        Me.chkMatchCase.Size = New System.Drawing.Size(88, 16)
+        Me.chkMatchCase.TabIndex = 2
+        Me.chkMatchCase.Text = "Match Case"
         '
         'txtReplace
         '
@@ -129,7 +129,7 @@ Partial Class FindNote
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
         Me.ClientSize = New System.Drawing.Size(352, 156)
         Me.Controls.Add(Me.chkMatchWholeWord)
-        Me.Controls.Add(Me.chkMathCase)
+        Me.Controls.Add(Me.chkMatchCase)
         Me.Controls.Add(Me.btnFind)
         Me.Controls.Add(Me.txtFind)
         Me.Controls.Add(Me.Label1)

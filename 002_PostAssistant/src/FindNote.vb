@@ -33,7 +33,7 @@ Public Class FindNote
         If text.Length > 0 And start >= 0 Then
 
             ' Obtain the location of the search string in oRichTextBox.
-            Dim indexToText As Integer = oRichTextBox.Find(text, start, If(chkMathCase.Checked, RichTextBoxFinds.MatchCase, RichTextBoxFinds.None))
+            Dim indexToText As Integer = oRichTextBox.Find(text, start, If(chkMatchCase.Checked, RichTextBoxFinds.MatchCase, RichTextBoxFinds.None))
 
             ' Determine whether the text was found in oRichTextBox.
             If indexToText >= 0 Then

@@ -192,7 +192,7 @@ End Function
     End Function
 #End Region
 
-#Region "GetFolerName"
+#Region "GetFolderName"
     ''' <summary>
     ''' Drops one trailing backslash and returns the last segment, so "C:\a\b\" gives "b". Any error
     ''' gives "".

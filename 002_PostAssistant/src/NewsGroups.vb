@@ -4,7 +4,7 @@ Public Class NewsGroups
     Private ListDownloadCanceled As Boolean
     Private mbConnectedToServer As Boolean
     Private miServerConnectTO As Integer
-    Private miSelectedGroupIndex As Int16
+    Private miSelectedNewsServerIndex As Int16
 
 #Region " Public Properties"
     Public Property SelectedGroupsList() As System.Collections.Generic.List(Of String)
@@ -49,10 +49,10 @@ Public Class NewsGroups
 
     Public Property NewsServerListIndex() As Int32
         Get
-            Return Me.miSelectedGroupIndex
+            Return Me.miSelectedNewsServerIndex
         End Get
         Set(ByVal Value As Int32)
-            miSelectedGroupIndex = Value
+            miSelectedNewsServerIndex = Value
             Me.cboNewsServers.SelectedIndex = Value
         End Set
     End Property
@@ -155,8 +155,8 @@ Public Class NewsGroups
     Private Sub NewsGroups_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LoadNewsServers()
         If Me.cboNewsServers.Properties.Items.Count > 0 Then
-            Me.cboNewsServers.SelectedIndex = Me.miSelectedGroupIndex
-            Settings.LoadSettings(miSelectedGroupIndex)
+            Me.cboNewsServers.SelectedIndex = Me.miSelectedNewsServerIndex
+            Settings.LoadSettings(miSelectedNewsServerIndex)
             Dim loadgroupsthread As New System.Threading.Thread(AddressOf LoadGroups)
             loadgroupsthread.Start()
         End If
@@ -403,7 +403,7 @@ Public Class NewsGroups
 
     Private Sub cboNewsServers_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboNewsServers.SelectedIndexChanged
         If Me.cboNewsServers.Properties.Items.Count > 0 Then
-            Me.miSelectedGroupIndex = Me.cboNewsServers.SelectedIndex
+            Me.miSelectedNewsServerIndex = Me.cboNewsServers.SelectedIndex
             Settings.LoadSettings(Me.cboNewsServers.SelectedIndex)
             Dim loadgroupsthread As New System.Threading.Thread(AddressOf LoadGroups)
             loadgroupsthread.Start()

@@ -35,7 +35,7 @@ Public Class frmDateTime
         fTextEditor.RichTextBox1.AppendText(lstDateTime.SelectedItem.ToString)
     End Sub
 
-    Private Sub btnClose_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         Me.Close()
 
     End Sub

@@ -62,7 +62,7 @@ Partial Class frmMessage
                 Me.optBothHtmAndTextFormat = New System.Windows.Forms.RadioButton
                 Me.optHtmlFormat = New System.Windows.Forms.RadioButton
                 Me.Label3 = New System.Windows.Forms.Label
-                Me.optTexFormat = New System.Windows.Forms.RadioButton
+                Me.optTextFormat = New System.Windows.Forms.RadioButton
                 Me.Panel6 = New System.Windows.Forms.Panel
                 Me.SimpleButton1 = New DevExpress.XtraEditors.SimpleButton
                 Me.XtraTabPage3 = New DevExpress.XtraTab.XtraTabPage
@@ -415,7 +415,7 @@ Partial Class frmMessage
                 Me.Panel2.Controls.Add(Me.optBothHtmAndTextFormat)
                 Me.Panel2.Controls.Add(Me.optHtmlFormat)
                 Me.Panel2.Controls.Add(Me.Label3)
-                Me.Panel2.Controls.Add(Me.optTexFormat)
+                Me.Panel2.Controls.Add(Me.optTextFormat)
                 Me.Panel2.Dock = System.Windows.Forms.DockStyle.Top
                 Me.Panel2.Location = New System.Drawing.Point(0, 0)
                 Me.Panel2.Name = "Panel2"
@@ -500,17 +500,17 @@ Partial Class frmMessage
                 Me.Label3.TabIndex = 1
                 Me.Label3.Text = "Message Format:"
                 '
-                'optTexFormat
+                'optTextFormat
                 '
-                Me.optTexFormat.AutoSize = True
-                Me.optTexFormat.Checked = True
-                Me.optTexFormat.Location = New System.Drawing.Point(113, 16)
-                Me.optTexFormat.Name = "optTexFormat"
-                Me.optTexFormat.Size = New System.Drawing.Size(165, 17)
-                Me.optTexFormat.TabIndex = 0
-                Me.optTexFormat.TabStop = True
-                Me.optTexFormat.Text = "Text Format (Recommended)"
-                Me.optTexFormat.UseVisualStyleBackColor = True
+                Me.optTextFormat.AutoSize = True
+                Me.optTextFormat.Checked = True
+                Me.optTextFormat.Location = New System.Drawing.Point(113, 16)
+                Me.optTextFormat.Name = "optTextFormat"
+                Me.optTextFormat.Size = New System.Drawing.Size(165, 17)
+                Me.optTextFormat.TabIndex = 0
+                Me.optTextFormat.TabStop = True
+                Me.optTextFormat.Text = "Text Format (Recommended)"
+                Me.optTextFormat.UseVisualStyleBackColor = True
                 '
                 'Panel6
                 '
@@ -826,7 +826,7 @@ Partial Class frmMessage
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents Panel2 As System.Windows.Forms.Panel
     Friend WithEvents Label3 As System.Windows.Forms.Label
-    Friend WithEvents optTexFormat As System.Windows.Forms.RadioButton
+    Friend WithEvents optTextFormat As System.Windows.Forms.RadioButton
     Friend WithEvents optBothHtmAndTextFormat As System.Windows.Forms.RadioButton
     Friend WithEvents optHtmlFormat As System.Windows.Forms.RadioButton
     Friend WithEvents Panel3 As System.Windows.Forms.Panel

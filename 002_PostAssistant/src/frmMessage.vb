@@ -4,7 +4,7 @@ Imports System.IO
 ''' Edits one message job and stores it as an .ini file named after the message in the program's
 ''' startup folder. The caller fills MessageListView, sets NewMessage and, for an edit,
 ''' SelectedIndex before showing the form; Load then reads the existing file into the controls
-''' through LoadMessage. Save runs ValidateForm. For a new message, UpdateProjectList rejects
+''' through LoadMessage. Save runs ValidateForm. For a new message, UpdateMessageList rejects
 ''' duplicate names and adds a list row before SaveMessage writes the file; for an edit, SaveMessage
 ''' writes the file and refreshes the existing row. The sender list travels through the shared
 ''' modMain.gSenderList rather than through a control on this form.
@@ -40,7 +40,7 @@ Public Class frmMessage
     ''' Only used when NewMessage is False; it indexes MessageListView both to find the .ini file to
     ''' load and to update or rename that row on save.
     ''' </summary>
-    Public SelectedIndex As Integer = 0 'The seleted message's index in the projects list view
+    Public SelectedIndex As Integer = 0 'The seleted message's index in the messages list view
     ''' <summary>
     ''' Read after the subject list dialog closes; when True the subject combo is left as it was.
     ''' </summary>
@@ -161,14 +161,14 @@ Public Class frmMessage
     End Sub
 
     ''' <summary>
-    ''' Both paths validate first; the new-message path goes through UpdateProjectList so that a
+    ''' Both paths validate first; the new-message path goes through UpdateMessageList so that a
     ''' duplicate name stops the save before any file is written.
     ''' </summary>
     Private Sub tbSaveMessage_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tbSaveMessage.ItemClick
         Attachments1.CancelThumbnailLoad = True
         If NewMessage = True Then
             If ValidateForm() = True Then
-                UpdateProjectList()
+                UpdateMessageList()
             End If
         Else
             If ValidateForm() = True Then
@@ -181,7 +181,7 @@ Public Class frmMessage
     ''' Name matching ignores case against the trimmed row text, so "Post" and "post" count as the
     ''' same name: on Windows both name one .ini file.
     ''' </summary>
-    Private Sub UpdateProjectList()
+    Private Sub UpdateMessageList()
         On Error Resume Next
         Dim Found As Boolean = False
         Dim i As Integer
@@ -195,7 +195,7 @@ Public Class frmMessage
             txtMessageName.Select()
             Exit Sub
         End If
-        'Update the projects list view
+        'Update the messages list view
         Dim apItem As ListViewItem = New ListViewItem
         ' The new row's columns are the name, the subject text, the number of selected groups and
         ' an empty fourth column, the same columns SaveMessage refreshes for edits.
@@ -252,7 +252,7 @@ Public Class frmMessage
             .TextMessage = TextEditor1.DocumentText
             .HtmlMessage = HtmlEditor1.HTMLSource
             'Message format
-            If optTexFormat.Checked = True Then
+            If optTextFormat.Checked = True Then
                 .MessageFormat = MessageSettings.Message_Format.Text
             ElseIf optHtmlFormat.Checked = True Then
                 .MessageFormat = MessageSettings.Message_Format.Html
@@ -277,7 +277,7 @@ Public Class frmMessage
             .NumberOfAttachmentsWithEachPost = Attachments1.NumberOfAttachmentsWithEachPost
             .SendAllAttachmentsWithEachPost = Attachments1.SendAllAttachmentsWithEachPost
 
-            .yEncodeAttachments = Attachments1.chkyEncodeAttachemts.Checked
+            .yEncodeAttachments = Attachments1.chkyEncodeAttachments.Checked
             .LimitSizeyEncodedFiles = Attachments1.chkLimitSizeYencodedFiles.Checked
             .yEncodedMaxFileSize = Attachments1.nudEncodedMaxFileSize.Value
             .yEncodedFileSizeType = Attachments1.cboEncodedFileSize.SelectedIndex
@@ -294,7 +294,7 @@ Public Class frmMessage
             Kill(Application.StartupPath + "\" + Trim(MessageListView.Items(SelectedIndex).Text) + ".ini")
         End If
 
-        ' A new message already received its row in UpdateProjectList, so only edits refresh the
+        ' A new message already received its row in UpdateMessageList, so only edits refresh the
         ' existing row here.
         If NewMessage = False Then
             MessageListView.Items(SelectedIndex).Text = " " + txtMessageName.Text
@@ -352,7 +352,7 @@ Public Class frmMessage
         'Message Format
         Select Case ms.MessageFormat
             Case MessageSettings.Message_Format.Text
-                optTexFormat.Checked = True
+                optTextFormat.Checked = True
             Case MessageSettings.Message_Format.Html
                 optHtmlFormat.Checked = True
             Case MessageSettings.Message_Format.Html_and_Text
@@ -363,7 +363,7 @@ Public Class frmMessage
         Attachments1.NumberOfAttachmentsWithEachPost = ms.NumberOfAttachmentsWithEachPost
         Attachments1.SendAllAttachmentsWithEachPost = ms.SendAllAttachmentsWithEachPost
 
-        Attachments1.chkyEncodeAttachemts.Checked = ms.yEncodeAttachments
+        Attachments1.chkyEncodeAttachments.Checked = ms.yEncodeAttachments
         Attachments1.chkLimitSizeYencodedFiles.Checked = ms.LimitSizeyEncodedFiles
         Attachments1.nudEncodedMaxFileSize.Value = ms.yEncodedMaxFileSize
         Attachments1.cboEncodedFileSize.SelectedIndex = ms.yEncodedFileSizeType

@@ -23,7 +23,7 @@ Partial Class frmSearch
 	Friend WithEvents lvGroups As System.Windows.Forms.ListView
 	Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
 	Friend WithEvents optAnywhereInName As System.Windows.Forms.RadioButton
-	Friend WithEvents optBegginning As System.Windows.Forms.RadioButton
+	Friend WithEvents optBeginning As System.Windows.Forms.RadioButton
 	Friend WithEvents optMatchSubCategoryName As System.Windows.Forms.RadioButton
 	Friend WithEvents sdf As System.Windows.Forms.GroupBox
 	Friend WithEvents txtTextToSearch As System.Windows.Forms.TextBox
@@ -40,7 +40,7 @@ Partial Class frmSearch
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmSearch))
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
         Me.optMatchSubCategoryName = New System.Windows.Forms.RadioButton()
-        Me.optBegginning = New System.Windows.Forms.RadioButton()
+        Me.optBeginning = New System.Windows.Forms.RadioButton()
         Me.optAnywhereInName = New System.Windows.Forms.RadioButton()
         Me.GroupBox2 = New System.Windows.Forms.GroupBox()
         Me.cmdAddToSelGroups = New DevExpress.XtraEditors.SimpleButton()
@@ -63,7 +63,7 @@ Partial Class frmSearch
         'GroupBox1
         '
         Me.GroupBox1.Controls.Add(Me.optMatchSubCategoryName)
-        Me.GroupBox1.Controls.Add(Me.optBegginning)
+        Me.GroupBox1.Controls.Add(Me.optBeginning)
         Me.GroupBox1.Controls.Add(Me.optAnywhereInName)
         Me.GroupBox1.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.GroupBox1.Location = New System.Drawing.Point(11, 9)
@@ -82,14 +82,14 @@ Partial Class frmSearch
         Me.optMatchSubCategoryName.TabIndex = 2
         Me.optMatchSubCategoryName.Text = "Match Exact (Sub) Category Name"
         '
-        'optBegginning
+        'optBeginning
         '
-        Me.optBegginning.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.optBegginning.Location = New System.Drawing.Point(16, 43)
-        Me.optBegginning.Name = "optBegginning"
-        Me.optBegginning.Size = New System.Drawing.Size(224, 26)
-        Me.optBegginning.TabIndex = 1
-        Me.optBegginning.Text = "Match at Beginning of Name"
+        Me.optBeginning.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.optBeginning.Location = New System.Drawing.Point(16, 43)
+        Me.optBeginning.Name = "optBeginning"
+        Me.optBeginning.Size = New System.Drawing.Size(224, 26)
+        Me.optBeginning.TabIndex = 1
+        Me.optBeginning.Text = "Match at Beginning of Name"
         '
         'optAnywhereInName
         '

@@ -58,7 +58,7 @@ Public Class frmSearch
 		For i = 0 To frmMain_lvGroups.Nodes.Count - 1
 			' Both sides are uppercased, so matching ignores case. Characters such as ?, # or [ in
 			' a word act as Like pattern characters, not literal text.
-			If optBegginning.Checked = True Then
+			If optBeginning.Checked = True Then
 				For CurrentWord = 0 To UBound(aWords)
 					If aWords(CurrentWord) <> "" Then
 						' For words "comp bin" and group "alt.binaries", "ALT.BINARIES" Like

@@ -31,7 +31,7 @@ Partial Class frmSendersList
     Me.cmdCancel = New DevExpress.XtraEditors.SimpleButton
     Me.Label2 = New System.Windows.Forms.Label
     Me.Label1 = New System.Windows.Forms.Label
-    Me.txtSubjectList = New System.Windows.Forms.TextBox
+    Me.txtSendersList = New System.Windows.Forms.TextBox
     CType(Me.imageCollection2, System.ComponentModel.ISupportInitialize).BeginInit()
     Me.SuspendLayout()
     '
@@ -77,15 +77,15 @@ Partial Class frmSendersList
     Me.Label1.TabIndex = 66
     Me.Label1.Text = "Enter or edit senders. (One sender per line)"
     '
-    'txtSubjectList
+    'txtSendersList
     '
-    Me.txtSubjectList.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-    Me.txtSubjectList.Location = New System.Drawing.Point(12, 31)
-    Me.txtSubjectList.Multiline = True
-    Me.txtSubjectList.Name = "txtSubjectList"
-    Me.txtSubjectList.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
-    Me.txtSubjectList.Size = New System.Drawing.Size(355, 172)
-    Me.txtSubjectList.TabIndex = 65
+    Me.txtSendersList.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+    Me.txtSendersList.Location = New System.Drawing.Point(12, 31)
+    Me.txtSendersList.Multiline = True
+    Me.txtSendersList.Name = "txtSendersList"
+    Me.txtSendersList.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+    Me.txtSendersList.Size = New System.Drawing.Size(355, 172)
+    Me.txtSendersList.TabIndex = 65
     '
     'frmSendersList
     '
@@ -96,7 +96,7 @@ Partial Class frmSendersList
     Me.Controls.Add(Me.cmdCancel)
     Me.Controls.Add(Me.Label2)
     Me.Controls.Add(Me.Label1)
-    Me.Controls.Add(Me.txtSubjectList)
+    Me.Controls.Add(Me.txtSendersList)
     Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
     Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
     Me.MaximizeBox = False
@@ -115,6 +115,6 @@ Partial Class frmSendersList
   Friend WithEvents cmdCancel As DevExpress.XtraEditors.SimpleButton
 	Friend WithEvents Label2 As System.Windows.Forms.Label
 	Friend WithEvents Label1 As System.Windows.Forms.Label
-	Friend WithEvents txtSubjectList As System.Windows.Forms.TextBox
+	Friend WithEvents txtSendersList As System.Windows.Forms.TextBox
  #End Region 
 End Class

@@ -19,7 +19,7 @@ Public Class frmSendersList
     gSenderList.Clear()
 
     ' Blank lines have no "<" and are dropped by the format check.
-    Dim arrSenders() As String = Me.txtSubjectList.Lines
+    Dim arrSenders() As String = Me.txtSendersList.Lines
     For i As Integer = 0 To arrSenders.Length - 1
       If IsValidSenderListFormat(arrSenders(i)) = True Then
         gSenderList.Add(arrSenders(i))
@@ -66,7 +66,7 @@ Public Class frmSendersList
         sItem = sItem & vbNewLine & gSenderList(i)
       End If
     Next
-    Me.txtSubjectList.Text = sItem
+    Me.txtSendersList.Text = sItem
     Me.cmdSave.Select()
   End Sub
 

@@ -1,7 +1,7 @@
 Public Class frmTips
     ''' <summary>
     ''' Holds the full paths of Tip1 to Tip5 in display order. Load fills it, and NextTip and
-    ''' LastTip read it by CurrentTipIndex.
+    ''' PreviousTip read it by CurrentTipIndex.
     ''' </summary>
     Private TipFiles As New ArrayList
     ''' <summary>
@@ -90,10 +90,10 @@ Public Class frmTips
     End Sub
 
     Private Sub cmdPreviousTip_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPreviousTip.Click
-        LastTip()
+        PreviousTip()
     End Sub
 
-    Private Sub LastTip()
+    Private Sub PreviousTip()
         On Error Resume Next
         If CurrentTipIndex > 0 Then
             CurrentTipIndex -= 1

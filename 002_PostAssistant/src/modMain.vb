@@ -29,19 +29,19 @@ Module modMain
 
     Public gSubjectList As String
     ''' <summary>
-    ''' Reads SettingName from HKEY_LOCAL_MACHINE\Software\PostAssistant. DefualtValue is returned
+    ''' Reads SettingName from HKEY_LOCAL_MACHINE\Software\PostAssistant. DefaultValue is returned
     ''' when the name or the key is absent. The result passes through a String
     ''' variable, so numeric values come back as text.
     ''' </summary>
-    Public Function GetRegistrySetting(ByVal SoftName As String, ByVal Subkey As String, ByVal SettingName As String, ByVal DefualtValue As Object) As Object
+    Public Function GetRegistrySetting(ByVal SoftName As String, ByVal Subkey As String, ByVal SettingName As String, ByVal DefaultValue As Object) As Object
         On Error Resume Next
         'Returns a certain value from the registry
         Dim reg, SubReg As RegistryKey, MainReg As RegistryKey
-        Dim sWork As String = DefualtValue
+        Dim sWork As String = DefaultValue
         MainReg = Registry.LocalMachine.OpenSubKey("Software")
         SubReg = MainReg.OpenSubKey("PostAssistant")
 
-        sWork = SubReg.GetValue(SettingName, DefualtValue)
+        sWork = SubReg.GetValue(SettingName, DefaultValue)
         Return sWork
 
     End Function

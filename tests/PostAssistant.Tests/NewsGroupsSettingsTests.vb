@@ -52,7 +52,7 @@ Public Class NewsGroupsSettingsTests
             Dim found As New List(Of String)
             Using dialogs As New ModalDialogs()
                 dialogs.OnForm(Of frmSearch)(Sub(s)
-                    For Each way As Object() In {New Object() {s.optMatchSubCategoryName, "test"}, New Object() {s.optAnywhereInName, "GEN"}, New Object() {s.optBegginning, "local"}}
+                    For Each way As Object() In {New Object() {s.optMatchSubCategoryName, "test"}, New Object() {s.optAnywhereInName, "GEN"}, New Object() {s.optBeginning, "local"}}
                         CType(way(0), RadioButton).Checked = True
                         s.txtTextToSearch.Text = CStr(way(1))
                         s.cmdSearch.PerformClick()

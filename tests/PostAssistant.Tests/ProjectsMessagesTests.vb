@@ -188,7 +188,7 @@ Public Class ProjectsMessagesTests
                     s.cmdSave.PerformClick()
                 End Sub)
                 dialogs.OnForm(Of frmSendersList)(Sub(s)
-                    s.txtSubjectList.Text = String.Join(Environment.NewLine, "Ann <ann@example.com>", "Bob <bob@example.com>")
+                    s.txtSendersList.Text = String.Join(Environment.NewLine, "Ann <ann@example.com>", "Bob <bob@example.com>")
                     s.cmdSave.PerformClick()
                 End Sub)
                 ' The message dialog's own buttons open the subject and sender dialogs, so its steps run after the handler returns.
@@ -200,7 +200,7 @@ Public Class ProjectsMessagesTests
                     m.HtmlEditor1.HTMLSource = "<b>Html body</b>"
                     m.optBothHtmAndTextFormat.Checked = True
                     m.Attachments1.AttachmentList = New List(Of String) From {attachment}
-                    m.Attachments1.chkyEncodeAttachemts.Checked = True
+                    m.Attachments1.chkyEncodeAttachments.Checked = True
                     m.Attachments1.chkLimitSizeYencodedFiles.Checked = True
                     m.Attachments1.nudEncodedMaxFileSize.Value = 250
                     m.Attachments1.cboEncodedFileSize.SelectedIndex = 2
@@ -242,7 +242,7 @@ Public Class ProjectsMessagesTests
                     Dim a As Attachments = m.Attachments1
                     shown = String.Join("|", m.txtMessageName.Text, m.cboSubjectList.Properties.Items.Count, m.txtSignatureFile.Text = signature, m.TextEditor1.DocumentText,
                         m.HtmlEditor1.HTMLSource.Contains("<b>Html body</b>"), m.optBothHtmAndTextFormat.Checked, a.AttachmentList.Single() = attachment, a.SendAllAttachmentsWithEachPost,
-                        a.chkyEncodeAttachemts.Checked, a.nudEncodedMaxFileSize.Value, a.cboEncodedFileSize.SelectedIndex, m.NewsGroups1.UseCustomGroupList,
+                        a.chkyEncodeAttachments.Checked, a.nudEncodedMaxFileSize.Value, a.cboEncodedFileSize.SelectedIndex, m.NewsGroups1.UseCustomGroupList,
                         m.NewsGroups1.SelectedGroupsList.Single(), m.nudPostNumber.Value, m.chkUseCustomSendersList.Checked, gSenderList.Count, m.txtOptionalNNTPHeaders.Text)
                     m.txtMessageName.Text = "Msg Two"
                     m.tbSaveMessage.PerformClick()
@@ -331,7 +331,7 @@ Public Class ProjectsMessagesTests
             gSenderList = New List(Of String) From {"Old <old@example.com>"}
             Dim s As New frmSendersList
             s.Show()
-            s.txtSubjectList.Text = String.Join(Environment.NewLine, "Ann <ann@example.com>", "ann@example.com", "<bob@example.com>", "Cy <cy@example>", "", "Di Doe <di@example.co.uk>")
+            s.txtSendersList.Text = String.Join(Environment.NewLine, "Ann <ann@example.com>", "ann@example.com", "<bob@example.com>", "Cy <cy@example>", "", "Di Doe <di@example.co.uk>")
             s.cmdSave.PerformClick()
             Assert.Equal({"Ann <ann@example.com>", "Di Doe <di@example.co.uk>"}, gSenderList)
         End Using
