@@ -121,18 +121,16 @@ Public Class Attachments
     ''' </summary>
     Private Sub AddFileToAttachListView(ByVal FilePath As String)
         On Error Resume Next
-        Dim FilePath2 As String = FilePath
         ' Everything after the last backslash, e.g. "C:\Pics\archive.tar.gz" gives
         ' "archive.tar.gz".
-        Dim fname As String = FilePath2.Substring(FilePath2.LastIndexOf("\") + 1)
+        Dim fname As String = FilePath.Substring(FilePath.LastIndexOf("\") + 1)
         ' Cut at the first dot, so "archive.tar.gz" is shown as "archive". A name with no dot
         ' makes IndexOf return -1 and Substring throw, and the row is then added without a label.
         Dim rname As String = fname.Substring(0, fname.IndexOf("."))
-        Dim F1 As New System.IO.FileInfo(FilePath2)
+        Dim F1 As New System.IO.FileInfo(FilePath)
         ' Size in KB rounded up: 1500 bytes is 1500/1024 = 1.46, shown as "2 kb". An empty file
         ' shows "0 kb".
         Dim Tmp As Long = Math.Ceiling(F1.Length / 1024)
-        Dim f2 As New System.IO.FileInfo(FilePath)
         Dim myIcon As System.Drawing.Icon
         ' Gets the icon the Windows shell associates with the file; it becomes the row's small and
         ' large icon.
@@ -143,7 +141,7 @@ Public Class Attachments
         lvItems(0) = New ListViewItem.ListViewSubItem
         lvItems(1) = New ListViewItem.ListViewSubItem
 
-        lvItems(0).Text = FilePath2
+        lvItems(0).Text = FilePath
         lvItems(1).Text = Tmp.ToString & " kb"
         ' Items.Add creates the row with its label and icon. The two subitems go in after it, so
         ' the path lands at SubItems(1) and the size at SubItems(2).
@@ -797,9 +795,8 @@ ErrorHandler:
         Dim startPoint As New Point(0, 0)
         Dim endPoint As New Point(W, H)
 
-        Dim brush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(startPoint, endPoint, _
+        Return New System.Drawing.Drawing2D.LinearGradientBrush(startPoint, endPoint, _
                                   SystemColors.ControlLight, SystemColors.ControlDark)
-        Return brush
     End Function
 
     Private Sub lvAttachments_DoubleClick1(ByVal sender As System.Object, ByVal e As System.EventArgs)

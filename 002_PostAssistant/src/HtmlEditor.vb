@@ -107,9 +107,7 @@ Public Class HtmlEditor
     Private Sub tbSetBackgroundColor_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tbSetBackgroundColor.ItemClick
         On Error Resume Next
         If ColorDialog1.ShowDialog <> Windows.Forms.DialogResult.OK Then Exit Sub
-        Dim myColor As Color
-        myColor = ColorDialog1.Color
-        HtmlEditorControl1.BodyBackColor = myColor
+        HtmlEditorControl1.BodyBackColor = ColorDialog1.Color
     End Sub
     ''' <summary>
     ''' Runs whenever the font edit's value changes, and applies it with CStr to the current

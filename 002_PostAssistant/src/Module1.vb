@@ -139,10 +139,7 @@ Function GetBrush(ByVal W As Single, ByVal H As Single) As Brush
     Dim p1 As New Point(0, 0)
     Dim p2 As New Point(CInt(W), CInt(H))
 
-    Dim brush As _
-        New Drawing2D.LinearGradientBrush(p1, p2, SystemColors.ControlLight, SystemColors.ControlDark)
-
-    Return brush
+    Return New Drawing2D.LinearGradientBrush(p1, p2, SystemColors.ControlLight, SystemColors.ControlDark)
 End Function
 #End Region
 
@@ -198,12 +195,11 @@ End Function
     ''' gives "".
     ''' </summary>
     Function GetSlash(ByVal Txt As String) As String
-        Dim c As String, sp() As Object
+        Dim sp() As Object
         Try
             If Microsoft.VisualBasic.Right(Txt, 1) = "\" Then Txt = Microsoft.VisualBasic.Left(Txt, Len(Txt) - 1)
             sp = Split(Txt, "\", -1, CompareMethod.Text)
-            c = sp(sp.Length - 1)
-            Return c
+            Return sp(sp.Length - 1)
         Catch
             Return ""
         End Try
@@ -214,7 +210,7 @@ End Function
     ''' empty, Left gets a negative length and throws, and "" is returned.
     ''' </summary>
     Function GetBeforeSlash(ByVal Txt As String) As String
-        Dim c, sp() As String
+        Dim sp() As String
         Dim i As Object
         Dim v As String
         Try
@@ -223,8 +219,7 @@ End Function
             For i = 0 To sp.Length - 2
                 v &= sp(i) & "\"
             Next
-            c = Microsoft.VisualBasic.Left(v, Len(v) - 1)
-            Return c
+            Return Microsoft.VisualBasic.Left(v, Len(v) - 1)
         Catch
             Return ""
         End Try
@@ -250,10 +245,10 @@ End Function
     End Sub
 
     Private Sub Mdown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
-        ' Zoom mode starts when the picture already fits the panel or GetKeyState(16) reports
+        ' Zoom mode starts when the picture already fits the panel or GetKeyState(Keys.ShiftKey) reports
         ' above 50. Otherwise only a left press starts a pan, recording the grab point within the
         ' picture.
-        If Not isBigger(sender, ownerPnl, False) Or GetKeyState(16) > 50 Then
+        If Not isBigger(sender, ownerPnl, False) Or GetKeyState(Keys.ShiftKey) > 50 Then
             Zooming = True
             Set_Cur(sender, "Zoom.cur")
             Zlx = e.X
@@ -305,8 +300,7 @@ End Function
             h = Zly - e.Y
         End If
 
-        Dim r As Rectangle = New Rectangle(x, y, wi, h)
-        Return r
+        Return New Rectangle(x, y, wi, h)
     End Function
 
     Private Sub Mmove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
@@ -367,10 +361,8 @@ End Function
     End Sub
 
     Public Sub Set_Cur(ByVal obj As Object, ByVal Res As String)
-        Dim assem As Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly
         ' The resource name is "DirF." followed by the file name given.
-        Dim c As Object = New Cursor(GetEmbeddedResource("DirF." & Res))
-        obj.Cursor = c
+        obj.Cursor = New Cursor(GetEmbeddedResource("DirF." & Res))
     End Sub
 
     Public Function GetEmbeddedResource(ByVal strname As String) As System.IO.Stream

@@ -572,7 +572,7 @@ Public Class NewsGroups
             FileStream = New System.IO.StreamWriter(sFilename, False)
 
             For x = 0 To (Me.lvSelectedGroups.Nodes.Count - 1)
-                FileStream.WriteLine(Me.lvSelectedGroups.Nodes(CInt(x)).Item("SelectedGroup"))
+                FileStream.WriteLine(Me.lvSelectedGroups.Nodes(x).Item("SelectedGroup"))
             Next x
 
             FileStream.Close()

@@ -33,7 +33,7 @@ Module Settings
 
         'Use a temp news server settings variable, this value will be used to populate the variables below.
         Dim NewsServer As New NewsServerSettings
-        If NewsServerIndex = -1 Then
+        If NewsServerIndex = LoadSettingsToLoad.LoadSettingsOnly Then
             NewsServer = Settings.NewsServers(Settings.SelectedNewsServerIndex)
         Else
             NewsServer = Settings.NewsServers(NewsServerIndex)

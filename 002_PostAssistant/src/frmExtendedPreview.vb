@@ -135,9 +135,7 @@ Public Class frmExtendedPreview
         Hi = P1.Height
         P1.Width = P1.Width / 1.1
         P1.Height = P1.Height / 1.1
-        Dim x As Object = P1.Left - (P1.Width - Wi) / 2
-        Dim y As Object = P1.Top - (P1.Height - Hi) / 2
-        movePicto(P1, x, y)
+        movePicto(P1, P1.Left - (P1.Width - Wi) / 2, P1.Top - (P1.Height - Hi) / 2)
         Move2Center(P1, Panel1, True)
     End Sub
     ''' <summary>
@@ -154,9 +152,7 @@ Public Class frmExtendedPreview
         Hi = P1.Height
         P1.Width = P1.Width * 1.1
         P1.Height = P1.Height * 1.1
-        Dim x As Object = P1.Left - (P1.Width - Wi) / 2
-        Dim y As Object = P1.Top - (P1.Height - Hi) / 2
-        movePicto(P1, x, y)
+        movePicto(P1, P1.Left - (P1.Width - Wi) / 2, P1.Top - (P1.Height - Hi) / 2)
         Move2Center(P1, Panel1, True)
     End Sub
     ''' <summary>
@@ -207,7 +203,6 @@ Public Class frmExtendedPreview
     Public Sub LoadPic(ByVal File_name As String)
         On Error Resume Next
         Dim NFileName As String = GetSlash(File_name)
-        Dim tTime As Double = Microsoft.VisualBasic.Timer
         LastP = P1.Image
         P1.Image = Image.FromFile(File_name)
         If Err.Number <> 0 Then Exit Sub

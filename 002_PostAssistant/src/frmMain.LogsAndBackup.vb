@@ -33,10 +33,9 @@ Partial Public Class frmMain
         ' Timer gives seconds since midnight as a Double, so yEndTime minus yStartTime is the
         ' encode time passed to GetTimeFromSeconds.
         Dim yStartTime As Double = DateAndTime.Timer
-        Dim sFileName As String = FileName
         ' Keeps only the text after the last backslash, so "C:\files\a.bin" gives "a.bin". With no
         ' backslash, LastIndexOf returns -1 and Substring(0) keeps the whole name.
-        Dim sShortFileName As String = sFileName.Substring(sFileName.LastIndexOf("\") + 1)
+        Dim sShortFileName As String = FileName.Substring(FileName.LastIndexOf("\") + 1)
 
         sbStatus.Caption = "yEncoding: " & sShortFileName
         AddToLog("Started yEncoding: " & sShortFileName)
@@ -758,8 +757,8 @@ ErrorHandler:
 
         ' The timestamp keeps file names from separate saves apart, as long as they are made in
         ' different seconds.
-        Dim sFileName As String = GetFileTimeStamp()
-        sFullPath = sLogFolderPath & "Sending Logs " & sFileName & ".txt"
+        Dim sTimeStamp As String = GetFileTimeStamp()
+        sFullPath = sLogFolderPath & "Sending Logs " & sTimeStamp & ".txt"
 
         ' Errors such as a missing folder are ignored by On Error Resume Next, so the log is
         ' simply not written.
@@ -783,8 +782,8 @@ ErrorHandler:
             sLogFolderPath = Settings.LogFolderPath & "\"
         End If
 
-        Dim sFileName As String = GetFileTimeStamp()
-        sFullPath = sLogFolderPath & "Server Logs " & sFileName & ".txt"
+        Dim sTimeStamp As String = GetFileTimeStamp()
+        sFullPath = sLogFolderPath & "Server Logs " & sTimeStamp & ".txt"
 
         ' False means an existing file with the same name is overwritten, not appended to.
         Dim swr As New IO.StreamWriter(sFullPath, False)
@@ -803,7 +802,6 @@ ErrorHandler:
         If Not Settings.LogPostProgress And sFullPath = "" Then Exit Sub
         If lvPostProgress.Nodes.Count = 0 Then Exit Sub
 
-        Dim sCSVline As String
         Dim sLogFolderPath As String
         If Settings.LogFolderPath.EndsWith("\") Then
             sLogFolderPath = Settings.LogFolderPath
@@ -811,8 +809,8 @@ ErrorHandler:
             sLogFolderPath = Settings.LogFolderPath & "\"
         End If
 
-        Dim sFileName As String = GetFileTimeStamp()
-        If sFullPath = "" Then sFullPath = sLogFolderPath & "Post Progress " & sFileName & ".csv"
+        Dim sTimeStamp As String = GetFileTimeStamp()
+        If sFullPath = "" Then sFullPath = sLogFolderPath & "Post Progress " & sTimeStamp & ".csv"
 
         Dim swr As New IO.StreamWriter(sFullPath, False)
 
@@ -822,8 +820,7 @@ ErrorHandler:
         Dim iCount As Integer
 
         ' The column order here must match the order in which fields are joined below.
-        sCSVline = "Posted OK,Newsgroup,Time of Post,Project,Message Name,Subject"
-        swr.WriteLine(sCSVline)
+        swr.WriteLine("Posted OK,Newsgroup,Time of Post,Project,Message Name,Subject")
 
 
         ' A field holding a comma or a quote is put in quotes, its quotes doubled, so it stays one

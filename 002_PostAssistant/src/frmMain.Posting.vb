@@ -4,7 +4,7 @@ Imports Xceed.FileSystem
 Imports Xceed
 Imports System.IO
 Imports System.Text
-Imports HtmlEditorControl
+Imports Microsoft.ConsultingServices.HtmlEditor
 Imports DevExpress.XtraTab
 Imports DevExpress
 Imports DevExpress.XtraEditors
@@ -805,11 +805,11 @@ Partial Public Class frmMain
 		Select Case e.Direction
 			Case 0
 				txtServerLogs.txtTextMessage.Text = txtServerLogs.txtTextMessage.Text & "Client:  " & e.Message & vbNewLine
-				ServerLogs = ServerLogs & "(" & GetTimeStamp() & ") " & "Client: " & e.Message & Chr(13) & Chr(10)
+				ServerLogs = ServerLogs & "(" & GetTimeStamp() & ") " & "Client: " & e.Message & vbCrLf
 
 			Case 1
 				txtServerLogs.txtTextMessage.Text = txtServerLogs.txtTextMessage.Text & "Server:  " & e.Message & vbNewLine
-				ServerLogs = ServerLogs & "(" & GetTimeStamp() & ") " & "Server: " & e.Message & Chr(13) & Chr(10)
+				ServerLogs = ServerLogs & "(" & GetTimeStamp() & ") " & "Server: " & e.Message & vbCrLf
 
 				'441 Article posting failed!
 				'Response: 441 502 Permission denied.

@@ -72,7 +72,6 @@ Partial Public Class frmMain
 
         On Error Resume Next
         Dim index As Integer = 0
-        Dim imgIndex As Integer
 
         index = Me.lvPostProgress.Nodes.Count
 
@@ -650,7 +649,7 @@ Partial Public Class frmMain
             MainFormLoaded = True
             Application.DoEvents()
 
-            Dim ShowTips As Boolean = CBool(GetSetting("PostAssistant", "Settings", "ShowTips", CStr(True)))
+            Dim ShowTips As Boolean = CBool(GetSetting("PostAssistant", "Settings", "ShowTips", "True"))
             If ShowTips = True Then
                 Dim frmTipsShow As New frmTips()
                 frmTipsShow.Show()
@@ -999,8 +998,7 @@ ErrorHandler:
             'Initialize the PostingTo postion
             If Not (File.Exists(strFile)) Then Exit Function
             s = DeserializeProgramSettings()
-            Dim NewsCount As Integer = s.NewsServers.Count
-            Return CShort(NewsCount)
+            Return CShort(s.NewsServers.Count)
 
         Catch
             Return 0

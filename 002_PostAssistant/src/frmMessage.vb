@@ -66,9 +66,9 @@ Public Class frmMessage
             Me.Text = "Edit Message Settings"
         Else
             Me.Text = "Create New Message"
-            ' New messages start with size-type index 1 and size limiting unchecked; edits take
-            ' these values from the saved file instead.
-            Attachments1.cboEncodedFileSize.SelectedIndex = 1
+            ' New messages start with kilobytes as the size type and size limiting unchecked; edits
+            ' take these values from the saved file instead.
+            Attachments1.cboEncodedFileSize.SelectedIndex = MessageSettings.FILE_SIZE_TYPE.KILOBYTES
             Attachments1.chkLimitSizeYencodedFiles.Checked = False
         End If
     End Sub
@@ -138,9 +138,7 @@ Public Class frmMessage
 
     Public Function GetHtml() As String
         On Error Resume Next
-        Dim Html As String
-        Html = HtmlEditor1.HTMLSource
-        Return Html
+        Return HtmlEditor1.HTMLSource
     End Function
 
     ''' <summary>

@@ -126,15 +126,13 @@ Public Class frmSearch
             Exit Sub
         End If
 
-        Dim SelectedWord As String
         Dim X As Integer
         Dim ParentNode As DevExpress.XtraTreeList.Nodes.TreeListNode = Nothing
 
         ' Wrapping the appends in an unbound load batches the tree updates into one.
         frmMain_lvSelGroups.BeginUnboundLoad()
         For X = 0 To lvGroups.Items.Count - 1
-            SelectedWord = lvGroups.Items(X).Text
-            frmMain_lvSelGroups.AppendNode(New Object() {SelectedWord}, ParentNode)
+            frmMain_lvSelGroups.AppendNode(New Object() {lvGroups.Items(X).Text}, ParentNode)
 
         Next
         frmMain_lvSelGroups.EndUnboundLoad()

@@ -117,7 +117,7 @@ Public Class frmSettings
         ' The combo's items run None, Tunnel, SOCKS4, SOCKS5, so the stored type is that index, 0
         ' to 3.
         oSettings.FirewallType = CType(cboFirewallType.SelectedIndex, Short)
-        oSettings.FirewallHost = CType(txtFirewallHost.Text, String)
+        oSettings.FirewallHost = txtFirewallHost.Text
         ' With type None the port box is empty and this conversion fails. On Error Resume Next
         ' then leaves the previously stored FirewallPort in place.
         oSettings.FirewallPort = CType(txtFirewallPort.Text, Integer)
@@ -172,7 +172,7 @@ Public Class frmSettings
 
         txtNewsServerAddress.Text = nsscurrentNewsServer.NewsServerAddress
         txtPort.Text = CType(nsscurrentNewsServer.Port, String)
-        numTimeOut.Value = CType(nsscurrentNewsServer.TimeOut, Decimal)
+        numTimeOut.Value = nsscurrentNewsServer.TimeOut
         txtUserName.Text = nsscurrentNewsServer.UserName
         txtPassword.Text = nsscurrentNewsServer.Password
         ' Set after the user name and password, so that when this unchecks the box the
@@ -181,7 +181,7 @@ Public Class frmSettings
         ' When the index changes, cboFirewallType_SelectedIndexChanged fills a default port or
         ' clears the fields. The saved host, port and login are copied only afterwards, so they
         ' win.
-        cboFirewallType.SelectedIndex = (CType(oSettings.FirewallType, Integer))
+        cboFirewallType.SelectedIndex = oSettings.FirewallType
         txtFirewallHost.Text = oSettings.FirewallHost
         txtFirewallPort.Text = CType(oSettings.FirewallPort, String)
         txtFirewallUsername.Text = oSettings.FirewallUsername
@@ -190,8 +190,8 @@ Public Class frmSettings
         ' numMaxAttempts keeps the default range of 1 to 100, numMinBetweenAttempts 1 to 60 and
         ' numTimeOut 1 to 120. A stored value outside its range raises an error, the line is
         ' skipped, and the control keeps its previous value.
-        numMaxAttempts.Value = CType(oSettings.AutoReconnectMaxAttempts, Decimal)
-        numMinBetweenAttempts.Value = CType(oSettings.AutoReconnectTimeBetweenAttempts, Decimal)
+        numMaxAttempts.Value = oSettings.AutoReconnectMaxAttempts
+        numMinBetweenAttempts.Value = oSettings.AutoReconnectTimeBetweenAttempts
         txtLogPath.Text = oSettings.LogFolderPath
         chkLogPostProgress.Checked = oSettings.LogPostProgress
         chkLogSendingEvents.Checked = oSettings.LogSendingEvents
@@ -286,7 +286,7 @@ Public Class frmSettings
         If Me.cboNewsServers.Items.Count = 0 Then
             txtNewsServerAddress.Text = ""
             txtNewsServerAddress.Enabled = False
-            txtPort.Text = CType(119, String)
+            txtPort.Text = "119"
             txtPort.Enabled = False
             chkUseAuthentication.Checked = False
             chkUseAuthentication.Enabled = False
@@ -294,7 +294,7 @@ Public Class frmSettings
             txtUserName.Enabled = False
             txtPassword.Text = ""
             txtPassword.Enabled = False
-            numTimeOut.Value = CType(30, Decimal)
+            numTimeOut.Value = 30
             cmdDeleteServer.Enabled = False
             numTimeOut.Enabled = False
 
@@ -307,8 +307,8 @@ Public Class frmSettings
             txtPassword.Enabled = False
             cmdDeleteServer.Enabled = True
             numTimeOut.Enabled = True
-            txtPort.Text = CType(119, String)
-            numTimeOut.Value = CType(30, Decimal)
+            txtPort.Text = "119"
+            numTimeOut.Value = 30
         End If
     End Sub
     ''' <summary>
@@ -335,8 +335,7 @@ Public Class frmSettings
     Private Sub cboFirewallType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboFirewallType.SelectedIndexChanged
         'sets default firewall port when selected from dropdown
         On Error Resume Next
-        Dim intSelectedIndex As Integer = cboFirewallType.SelectedIndex
-        Select Case intSelectedIndex
+        Select Case cboFirewallType.SelectedIndex
             Case 0
                 'none
                 txtFirewallHost.Text = ""
@@ -407,15 +406,13 @@ Public Class frmSettings
     Private Sub cmdDeleteServer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDeleteServer.Click
         'this sub handles deleting a news server from the program settings file.
         If Me.cboNewsServers.Text = "" Then Exit Sub
-        Dim strServerName As String = Me.cboNewsServers.Text
 
         Try
             If MsgBox("Are you sure you want to delete the selected news server.  The current operation cannot be undone!", MsgBoxStyle.YesNo, "Confirm Delete") = MsgBoxResult.Yes Then
 
                 'get news servers
-                Dim intSelectedServer As Integer = Me.cboNewsServers.SelectedIndex
                 'remove server from list of news servers:
-                oSettings.NewsServers.RemoveAt(intSelectedServer)
+                oSettings.NewsServers.RemoveAt(Me.cboNewsServers.SelectedIndex)
                 'serialize out the settings data
 
 

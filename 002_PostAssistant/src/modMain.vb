@@ -36,7 +36,7 @@ Module modMain
     Public Function GetRegistrySetting(ByVal SoftName As String, ByVal Subkey As String, ByVal SettingName As String, ByVal DefaultValue As Object) As Object
         On Error Resume Next
         'Returns a certain value from the registry
-        Dim reg, SubReg As RegistryKey, MainReg As RegistryKey
+        Dim SubReg As RegistryKey, MainReg As RegistryKey
         Dim sWork As String = DefaultValue
         MainReg = Registry.LocalMachine.OpenSubKey("Software")
         SubReg = MainReg.OpenSubKey("PostAssistant")
@@ -107,7 +107,7 @@ Module modMain
     ''' </summary>
     Public Function GetEmailFromMailListRecord(ByVal sRecord As String) As String
         On Error Resume Next
-        Dim vaListItem As String, vAddress As String
+        Dim vAddress As String
         Dim vListItem As Short
         Dim oParts() As String
 
@@ -122,9 +122,8 @@ Module modMain
         '6 - 'SOMENAME <E-MAIL@NAME.COM>'
         '7 - <'SOMENAME <E-MAIL@NAME.COM>'>
         '8 - 'SOME NAME' E-MAIL@NAME.COM
-        vaListItem = sRecord
         sReason = ""
-        If IsEMailAddress(vaListItem, sReason) Then
+        If IsEMailAddress(sRecord, sReason) Then
             Return sRecord
         End If
         If Left$(sRecord, 1) = "<" And Right$(sRecord, 1) = ">" Then
