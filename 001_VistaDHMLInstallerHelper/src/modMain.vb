@@ -19,11 +19,7 @@ Module modMain
 
 		Dim sOSVersion As String
 
-		Dim myArchInfo As OperatingSystem
-
-		myArchInfo = Environment.OSVersion
-
-		With myArchInfo
+		With Environment.OSVersion
 			Select Case .Platform
 
 				Case PlatformID.Win32Windows
