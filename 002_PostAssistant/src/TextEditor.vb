@@ -15,7 +15,6 @@ Public Class TextEditor
     ''' to the next within a job.
     ''' </summary>
     Dim checkPrint As Integer
-    Dim flag, flag1 As Boolean
     ''' <summary>
     ''' Current document name; an empty value makes Save fall through to SaveAs.
     ''' </summary>

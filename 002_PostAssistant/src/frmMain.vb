@@ -70,36 +70,15 @@ Partial Public Class frmMain
 #End Region
 
 
-    ''' <summary>
-    ''' This object is created by its field initializer during construction, before
-    ''' InitializeComponent runs.
-    ''' </summary>
     Private oProjects As New ProjectLists
-    ''' <summary>
-    ''' ProjectListViewIndex and MessageListViewIndex start at 0 until they are assigned.
-    ''' </summary>
     Private ProjectListViewIndex As Integer
     Private MessageListViewIndex As Integer
 
-    ''' <summary>
-    ''' SendingMethod has no initializer, so it holds the default value of SendMethod until it is
-    ''' assigned.
-    ''' </summary>
     Private SendingMethod As SendMethod
 
-    ''' <summary>
-    ''' Both objects are created at construction. oMessageSettings starts as an empty list, so code
-    ''' that reads it before it is filled sees Count 0 rather than Nothing.
-    ''' </summary>
     Private oProjectSettings As New ProjectSettings
     Private oMessageSettings As New List(Of MessageSettings)
 
-    ''' <summary>
-    ''' These are Short counters, so any of them passing 32,767 raises an OverflowException unless
-    ''' integer overflow checks are turned off. miYencAttachmentIndex is an Integer and can reach
-    ''' 2,147,483,647 instead. The explicit = 0 initializers match the default value and make the
-    ''' starting state visible.
-    ''' </summary>
     Private miMessageIndex As Short = 0
     Private miAttachmentIndex As Short = 0
     Private miYencAttachmentIndex As Integer = 0
@@ -109,64 +88,30 @@ Partial Public Class frmMain
     Private miPostThisMessageXTimesCounter As Short = 0
     Private miCustomSendersListIndex As Short = 0
 
-    ''' <summary>
-    ''' All of these Boolean flags start as False.
-    ''' </summary>
     Private ConnectToDifferentNewsServer As Boolean
     Private StopPosting As Boolean
     Private FinishedPosting As Boolean
     Private LoadedEncodedAttachments As Boolean
 
     Private mbConnectedToServer As Boolean
-    ''' <summary>
-    ''' mlngListProgressCount is a Long and has far more range than the Short counters around it.
-    ''' miServerConnectTO is a Short and has the same 32,767 ceiling as the indexes above.
-    ''' </summary>
     Private mlngListProgressCount As Long
     Private miServerConnectTO As Short
-    ''' <summary>
-    ''' The explicit 0 here is the same as the default value.
-    ''' </summary>
     Private miDelayBetweenPostsCounter As Short = 0
 
-    ''' <summary>
-    ''' checkPrint starts at 0 until it is assigned.
-    ''' </summary>
     Private checkPrint As Integer
 
-    ''' <summary>
-    ''' PostingPaused starts as False and PostCount starts at 0, and PostCount is an Integer rather
-    ''' than a Short.
-    ''' </summary>
     Private PostingPaused As Boolean
     Private PostCount As Integer
 
-    ''' <summary>
-    ''' FormLoaded is set explicitly to False, which is also the Boolean default. The initializer
-    ''' only makes the starting state visible.
-    ''' </summary>
     Private FormLoaded As Boolean = False
 
-    ''' <summary>
-    ''' CurrentSubject and ServerLogs start as Nothing, not as an empty string. VB's &amp; operator
-    ''' and comparisons with "" treat Nothing as empty. Calling a String member such as Length on
-    ''' either field before it is assigned throws a NullReferenceException.
-    ''' </summary>
     Private CurrentSubject As String
 
     Private ServerLogs As String
 
-    ''' <summary>
-    ''' FinishedCountingPosts starts as False and TotalPostCount starts at 0.
-    ''' </summary>
     Private FinishedCountingPosts As Boolean
     Private TotalPostCount As Integer
 
-    ''' <summary>
-    ''' oYenc and zip_events are created during construction and declared WithEvents, so any Handles
-    ''' oYenc or Handles zip_events methods are attached at that point. Assigning a new instance to
-    ''' either field detaches those handlers from the old object and attaches them to the new one.
-    ''' </summary>
     Private WithEvents oYenc As New Yenc
     Private WithEvents zip_events As New Xceed.Zip.ZipEvents
 

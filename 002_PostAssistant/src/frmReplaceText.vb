@@ -9,14 +9,14 @@ Public Class frmReplaceText
     End Sub
 
     Private Sub btnReplace_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReplace.Click
-        Dim inputString As String = txtReplace.Text
-        Dim outputString As String = txtReplacewith.Text
+        Dim searchString As String = txtReplace.Text
+        Dim replaceString As String = txtReplacewith.Text
 
         ' Replaces every case-sensitive match, so "a" to "x" turns "a-b-a" into "x-b-x"; empty
         ' search text passes Contains and closes the dialog.
-        If fTextEditor.RichTextBox1.Text.Contains(inputString) Then
+        If fTextEditor.RichTextBox1.Text.Contains(searchString) Then
             If txtReplace.Text <> "" Then
-                fTextEditor.RichTextBox1.Text = fTextEditor.RichTextBox1.Text.Replace(inputString, outputString)
+                fTextEditor.RichTextBox1.Text = fTextEditor.RichTextBox1.Text.Replace(searchString, replaceString)
             Else
                 Me.Close()
             End If
