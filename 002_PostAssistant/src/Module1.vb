@@ -245,10 +245,9 @@ End Function
     End Sub
 
     Private Sub Mdown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
-        ' Zoom mode starts when the picture already fits the panel or GetKeyState(Keys.ShiftKey) reports
-        ' above 50. Otherwise only a left press starts a pan, recording the grab point within the
-        ' picture.
-        If Not isBigger(sender, ownerPnl, False) Or GetKeyState(Keys.ShiftKey) > 50 Then
+        ' Zoom mode starts when the picture already fits the panel or Shift is held. Otherwise only a
+        ' left press starts a pan, recording the grab point within the picture.
+        If Not isBigger(sender, ownerPnl, False) Or (Control.ModifierKeys And Keys.Shift) = Keys.Shift Then
             Zooming = True
             Set_Cur(sender, "Zoom.cur")
             Zlx = e.X

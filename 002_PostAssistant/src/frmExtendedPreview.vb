@@ -34,7 +34,7 @@ Public Class frmExtendedPreview
         InitializeComponent()
 
         'Add any initialization after the InitializeComponent() call
-
+        MakeMovable(P1, Panel1)
     End Sub
 
     ''' <summary>

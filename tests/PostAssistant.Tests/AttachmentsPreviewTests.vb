@@ -102,12 +102,21 @@ Public Class AttachmentsPreviewTests
         File.WriteAllText(unreadable, "not a picture")
         Dim shown As New List(Of String)
         Dim properties As New List(Of String)
-        Dim before As Integer
+        Dim dragged As New List(Of String)
+        Dim before, fitted As Integer
         Using New ProgramFolder()
             Dim main As frmMain = MainWithAProject()
             Using dialogs As New ModalDialogs()
                 dialogs.OnForm(Of frmExtendedPreview)(Sub(f) f.BeginInvoke(New MethodInvoker(Sub()
                     shown.Add(Path.GetFileName(f.sbPicName.Caption) & " " & f.ListViewIndex)
+                    ' A drag across the fitted picture zooms the dragged rectangle (a quarter of its width) up to the
+                    ' picture's width, from the panel's corner; a left drag on the now larger picture moves it by the drag.
+                    fitted = f.P1.Width
+                    Dim q As Integer = fitted \ 4
+                    Drag(f.P1, New Point(q, q), New Point(2 * q, q + q \ 2))
+                    dragged.Add(f.P1.Left & "," & f.P1.Top & " " & f.P1.Width)
+                    Drag(f.P1, New Point(50, 50), New Point(20, 30))
+                    dragged.Add(f.P1.Left & "," & f.P1.Top & " " & f.P1.Width)
                     f.tbProperties.PerformClick()
                     For Each b In {f.tbBack, f.tbNext, f.tbNext, f.tbNext, f.tbNext, f.tbBack, f.tbNext}
                         b.PerformClick()
@@ -135,6 +144,8 @@ Public Class AttachmentsPreviewTests
                 End Sub)
                 Assert.Equal({"a.jpg 1", "a.jpg 0", "a.jpg 1", "b.bmp 2", "c.png 3", "c.png 4", "c.png 3", "c.png 4", "200x300"}, shown)
                 Assert.Equal({"False", "a.v2.gif"}, properties)
+                Dim zoomed As Integer = CInt(fitted * fitted / (fitted \ 4))
+                Assert.Equal({$"{-fitted},{-fitted} {zoomed}", $"{-fitted - 30},{-fitted - 20} {zoomed}"}, dragged)
                 Assert.Empty(dialogs.Texts.Skip(before))
             End Using
         End Using
@@ -143,6 +154,13 @@ Public Class AttachmentsPreviewTests
         End Using
         Assert.Equal("not a picture", File.ReadAllText(unreadable))
         RemoveFiles(pics.Concat({text, unreadable}).ToArray())
+    End Sub
+
+    ''' <summary>A left press at one point of the picture, a move and a release at another.</summary>
+    Private Shared Sub Drag(picture As PictureBox, from As Point, [to] As Point)
+        Raise(picture, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, from.X, from.Y, 0))
+        Raise(picture, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, [to].X, [to].Y, 0))
+        Raise(picture, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, [to].X, [to].Y, 0))
     End Sub
 
     <Fact>
