@@ -10,8 +10,6 @@ Imports System.Runtime.InteropServices
 ''' split a folder path at its last backslash.
 ''' </summary>
 Module Module1
-    Declare Function GetKeyState Lib "user32" ( _
-    ByVal nVirtKey As Integer) As Integer
 
 #Region "Animation"
     ''' <summary>
